@@ -1,0 +1,180 @@
+''' <summary>
+''' Takes data.hu links from the clipboard and resolves them one at a time on BackgroundWorker1,
+''' listing the results in ListBox2 in the same order.
+''' </summary>
+Public Class Decrypter
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Me.Dispose()
+        Form1.Focus()
+    End Sub
+
+    Private Sub Decrypter_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.LocalRenderer = Form1.RibbonManager1.Renderer
+        Me.StatusBar1.LocalRenderer = Form1.RibbonManager1.Renderer
+
+        ' Resolving stays off until links are loaded, and copying stays off until resolving has
+        ' finished.
+        Button2.Enabled = False
+        Button4.Enabled = False
+
+        Label2.Text = "Várakozás..."
+
+    End Sub
+
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+        ListBox1.Items.Clear()
+        ListBox2.Items.Clear()
+        Button2.Enabled = False
+        Button4.Enabled = False
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+
+        Dim clipped As String
+        Dim counter As Integer
+        Dim counter2 As Integer
+        Dim add As String = ""
+        Dim add2
+        Dim bool As Boolean = False
+
+        If Clipboard.ContainsText = True Then
+            clipped = Clipboard.GetText(TextDataFormat.Text)
+            ' Lines are split on CR only. With CRLF text the LF stays at the start of the next
+            ' line, and the else branch drops that first character.
+            For counter = 0 To (Len(clipped) - 1)
+
+                If clipped(counter) <> (Chr(13)) Then
+                    add = add & (clipped(counter))
+                Else
+
+                    If add(0) = "h" Then
+                        If InStr(add, "http://data.hu/get/") = 1 Then
+                            If Strings.Right(add, 5) = ".html" Then
+                                add = Strings.Left(add, (InStr(add, ".html") - 1))
+                            End If
+                            ListBox1.Items.Add(add)
+                        Else
+                            ' Rejected lines are only flagged here, so one message covers all of
+                            ' them after the loop.
+                            bool = True
+                        End If
+                    Else
+                        add2 = ""
+                        For counter2 = 1 To (Len(add) - 1)
+                            add2 = add2 + (add(counter2))
+                        Next
+                        If (InStr(add2, "http://data.hu/get/")) = 1 Then
+                            If Strings.Right(add2, 5) = ".html" Then
+                                add2 = Strings.Left(add2, (InStr(add2, ".html") - 1))
+                            End If
+                            ListBox1.Items.Add(add2)
+                        Else
+                            bool = True
+                        End If
+                    End If
+                    add = ""
+                End If
+            Next
+
+            ' The last line has no trailing CR, so it is handled here after the loop.
+            If add(0) = "h" Then
+                If InStr(add, "http://data.hu/get/") = 1 Then
+                    If Strings.Right(add, 5) = ".html" Then
+                        add = Strings.Left(add, (InStr(add, ".html") - 1))
+                    End If
+                    ListBox1.Items.Add(add)
+                Else
+                    bool = True
+                End If
+            Else
+                add2 = ""
+                For counter2 = 1 To (Len(add) - 1)
+                    add2 = add2 + (add(counter2))
+                Next
+                If (InStr(add2, "http://data.hu/get/")) = 1 Then
+                    If Strings.Right(add2, 5) = ".html" Then
+                        add2 = Strings.Left(add2, (InStr(add2, ".html") - 1))
+                    End If
+                    ListBox1.Items.Add(add2)
+                Else
+                    bool = True
+                End If
+            End If
+
+            Button2.Enabled = True
+
+        End If
+        If bool = True Then
+            MsgBox("Egy, vagy több link nem felelt meg az alábbi feltétel(ek)nek: " & Chr(13) & Chr(10) & "- data.hu-s letöltő link (http://data.hu/get/xxxxx/w.xyz)" & Chr(13) & Chr(10) & "- link formátum (http://....)", MsgBoxStyle.Critical, "Link Hiba")
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Takes no arguments so RunWorkerCompleted can call it. Each run resolves one link, and the
+    ''' chain ends when ListBox1 is empty, which is when copying is enabled.
+    ''' </summary>
+    Private Sub Button2_Click() Handles Button2.Click
+        If ListBox1.Items.Count > 0 Then
+            BackgroundWorker1.RunWorkerAsync()
+            Label2.Text = "Dekriptálás, türelem!"
+        Else
+            Label2.Text = "Várakozás..."
+            Button4.Enabled = True
+        End If
+    End Sub
+
+    Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
+        ' Only the first pending link is resolved per run. AddLinks removes it, so the next run
+        ' gets the following one.
+        Call module4.Main(ListBox1.Items(0))
+        Dim cl2 As New ChangeListbox2(AddressOf Me.AddLinks)
+
+        ' AddLinks changes controls, so it runs on the UI thread through Invoke.
+        Me.Invoke(cl2)
+    End Sub
+
+    Private Sub AddLinks()
+        ' An empty result, as from a page that could not be fetched, is listed as a dead link.
+        If downloadlink = "" Then
+            ListBox2.Items.Add("Halott link")
+        Else
+            ListBox2.Items.Add(downloadlink)
+        End If
+        ListBox1.Items.RemoveAt(0)
+        Label2.Text = "Dekriptálás, türelem!"
+    End Sub
+
+    Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
+
+        Call Button2_Click()
+
+    End Sub
+
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+
+        Dim clipped As String = ""
+        Dim counter As Integer
+
+        With ListBox2
+            For counter = 0 To (ListBox2.Items.Count - 1)
+                clipped = clipped & .Items(counter).ToString & Chr(13) & Chr(10)
+            Next
+        End With
+
+        If Len(clipped) = 0 Then
+            Exit Sub
+        End If
+
+        ' Drops the trailing CRLF, e.g. "a", "b" gives "a\r\nb\r\n" (6 chars), which becomes
+        ' "a\r\nb".
+        clipped = Strings.Left(clipped, Len(clipped) - 2)
+
+        Form1.Clip = clipped
+
+        Clipboard.SetText(clipped)
+
+    End Sub
+
+End Class

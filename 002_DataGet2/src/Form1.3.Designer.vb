@@ -1,0 +1,49 @@
+Partial Class Form1
+    Inherits Divelements.SandRibbon.RibbonForm
+
+    Friend WithEvents Button13 As Divelements.SandRibbon.Button
+    Friend WithEvents Button14 As Divelements.SandRibbon.Button
+    Friend WithEvents RibbonTab3 As Divelements.SandRibbon.RibbonTab
+    Friend WithEvents RibbonChunk6 As Divelements.SandRibbon.RibbonChunk
+    Friend WithEvents RibbonChunk7 As Divelements.SandRibbon.RibbonChunk
+    Friend WithEvents RibbonChunk8 As Divelements.SandRibbon.RibbonChunk
+    Friend WithEvents RibbonChunk9 As Divelements.SandRibbon.RibbonChunk
+    Friend WithEvents CheckBox1 As Divelements.SandRibbon.CheckBox
+    Friend WithEvents CheckBox2 As Divelements.SandRibbon.CheckBox
+    Friend WithEvents CheckBox3 As Divelements.SandRibbon.CheckBox
+    Friend WithEvents WindowsComboBox1 As Divelements.SandRibbon.WindowsComboBox
+    Friend WithEvents WindowsComboBox2 As Divelements.SandRibbon.WindowsComboBox
+    Friend WithEvents CheckBox4 As Divelements.SandRibbon.CheckBox
+    Friend WithEvents CheckBox5 As Divelements.SandRibbon.CheckBox
+    Friend WithEvents CheckBox6 As Divelements.SandRibbon.CheckBox
+    Friend WithEvents RibbonChunk10 As Divelements.SandRibbon.RibbonChunk
+    Friend WithEvents Button15 As Divelements.SandRibbon.Button
+    Friend WithEvents MainMenuItem2 As Divelements.SandRibbon.MainMenuItem
+    Friend WithEvents RibbonManager1 As Divelements.SandRibbon.RibbonManager
+    Friend WithEvents QuickAccessToolBar1 As Divelements.SandRibbon.QuickAccessToolBar
+    Friend WithEvents Button16 As Divelements.SandRibbon.Button
+    Friend WithEvents Button17 As Divelements.SandRibbon.Button
+    Friend WithEvents Button18 As Divelements.SandRibbon.Button
+    Friend WithEvents Button19 As Divelements.SandRibbon.Button
+    Friend WithEvents StatusBar1 As Divelements.SandRibbon.StatusBar
+    Friend WithEvents Label1 As Divelements.SandRibbon.Label
+    Friend WithEvents Label2 As Divelements.SandRibbon.Label
+    Friend WithEvents SplitContainer2 As System.Windows.Forms.SplitContainer
+    Friend WithEvents TreeView1 As System.Windows.Forms.TreeView
+    Friend WithEvents ListView3 As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ListView2 As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Button20 As Divelements.SandRibbon.Button
+    Friend WithEvents EszközökToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DekriptálásToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LinkellenörzőToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents KarbantartásToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FeltöltésToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LinkHozzáadásaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Button21 As Divelements.SandRibbon.Button
+    Friend WithEvents RSSReaderToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Timer2 As System.Windows.Forms.Timer
+End Class
