@@ -137,10 +137,10 @@ Public Class Decrypter
 
     Private Sub AddLinks()
         ' An empty result, as from a page that could not be fetched, is listed as a dead link.
-        If downloadlink = "" Then
+        If module4.downloadlink = "" Then
             ListBox2.Items.Add("Halott link")
         Else
-            ListBox2.Items.Add(downloadlink)
+            ListBox2.Items.Add(module4.downloadlink)
         End If
         ListBox1.Items.RemoveAt(0)
         Label2.Text = "Dekriptálás, türelem!"

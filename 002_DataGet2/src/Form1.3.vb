@@ -393,14 +393,14 @@ Partial Public Class Form1
         If AutomaticCellSize = False Then
             ' For an Integer, Nothing is 0, so a saved first width of 0 means no widths were
             ' saved. The current widths are then captured and automatic sizing is switched on.
-            ' ListView1 needs at least 7 columns.
+            ' Cell(1) to Cell(6) hold the widths of ListView1's six columns 0 to 5.
             If Cell(1) <> Nothing Then
-                For a = 1 To 7
+                For a = 1 To 6
                     ListView1.Columns.Item(a - 1).Width = Cell(a)
                 Next
             Else
                 AutomaticCellSize = True
-                For a = 1 To 7
+                For a = 1 To 6
                     Cell(a) = ListView1.Columns.Item(a - 1).Width
                 Next
             End If
@@ -418,18 +418,18 @@ Partial Public Class Form1
             link = oRead.ReadLine
             s3 = ""
             s4 = ""
-            s1 = Left(link, InStr(link, "|") - 1)
-            s2 = Right(link, Len(link) - InStrRev(link, "|"))
+            s1 = Strings.Left(link, InStr(link, "|") - 1)
+            s2 = Strings.Right(link, Len(link) - InStrRev(link, "|"))
             For x1 = Len(s1) + 1 To Len(link) - Len(s2) - 2
                 s3 = s3 & link.Chars(x1)
             Next
-            s6 = Left(s3, InStr(s3, "|") - 1)
-            s8 = Right(s3, Len(s3) - InStrRev(s3, "|"))
+            s6 = Strings.Left(s3, InStr(s3, "|") - 1)
+            s8 = Strings.Right(s3, Len(s3) - InStrRev(s3, "|"))
             For x2 = Len(s6) + 1 To Len(s3) - Len(s8) - 2
                 s4 = s4 & s3.Chars(x2)
             Next
-            s5 = Left(s4, InStr(s4, "|") - 1)
-            s7 = Right(s4, Len(s4) - InStrRev(s4, "|"))
+            s5 = Strings.Left(s4, InStr(s4, "|") - 1)
+            s7 = Strings.Right(s4, Len(s4) - InStrRev(s4, "|"))
             ListView1.Items.Add(s1, 0)
             ListView1.Items.Item(ListView1.Items.Count - 1).SubItems.Add(s6)
             ListView1.Items.Item(ListView1.Items.Count - 1).SubItems.Add("Szünetel")
@@ -452,8 +452,8 @@ Partial Public Class Form1
         While oRead.Peek <> -1
             x6 = oRead.ReadLine
             s9 = ""
-            s1 = Left(x6, InStr(x6, "|") - 1)
-            s2 = Right(x6, Len(x6) - InStrRev(x6, "|"))
+            s1 = Strings.Left(x6, InStr(x6, "|") - 1)
+            s2 = Strings.Right(x6, Len(x6) - InStrRev(x6, "|"))
             For x4 = Len(s1) + 1 To Len(x6) - Len(s2) - 2
                 s9 = s9 & x6.Chars(x4)
             Next

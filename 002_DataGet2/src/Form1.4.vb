@@ -204,8 +204,8 @@ Partial Public Class Form1
         If Not My.Computer.FileSystem.DirectoryExists(downloadway) Then
             My.Computer.FileSystem.CreateDirectory(downloadway)
         End If
-        Main(mit)
-        WebFile = downloadlink
+        LinkExtractor.Main(mit)
+        WebFile = LinkExtractor.downloadlink
         ' A downloadlink of "|" marks a dead link.
         If WebFile = "|" Then
             ev = New Deadlinks(AddressOf HalottLink)
@@ -223,7 +223,7 @@ NEWDL:
         Try
             request = HttpWebRequest.Create(WebFile)
             If ProxyEnabled Then
-                proxy = New WebProxy(ProxyServerIP, ProxyServerPort)
+                proxy = New WebProxy(ProxyServerIP, CInt(ProxyServerPort))
                 request.Proxy = proxy
             End If
             If isresume Then
@@ -562,11 +562,12 @@ NEWDL:
         Refresh()
     End Sub
     ''' <summary>
-    ''' In manual mode, widths the user drags are kept in Cell so FileokMentese can save them.
+    ''' In manual mode, widths the user drags are kept in Cell so FileokMentese can save them;
+    ''' column i is kept in Cell(i + 1), where Form1_Load restores it from.
     ''' </summary>
     Private Sub ListView1_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnWidthChangedEventArgs) Handles ListView1.ColumnWidthChanged
         If AutomaticCellSize = False Then
-            Cell(e.ColumnIndex) = ListView1.Columns(e.ColumnIndex).Width
+            Cell(e.ColumnIndex + 1) = ListView1.Columns(e.ColumnIndex).Width
         End If
     End Sub
     Private Sub SplitContainer1_SplitterMoved(ByVal sender As System.Object, ByVal e As System.Windows.Forms.SplitterEventArgs)

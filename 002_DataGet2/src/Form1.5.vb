@@ -39,8 +39,7 @@ Partial Public Class Form1
 
 #End Region
 
-    Private Sub Form1_FormClosed()
-
+    Private Sub Form1_FormClosed() Handles Me.FormClosed
         ' Restores the window state that was saved earlier before the shutdown steps run.
         Me.WindowState = PrevWindowsStat
 
@@ -509,7 +508,7 @@ Partial Public Class Form1
     ''' Any running downloads are stopped first. Then every row is selected, because
     ''' Button1_Activate acts on the selection.
     ''' </summary>
-    Private Sub ÖsszesIndításaToolStripMenuItem_Click()
+    Private Sub ÖsszesIndításaToolStripMenuItem_Click() Handles ÖsszesIndításaToolStripMenuItem.Click
         If CurrSimDownloads Then
             ÖsszesLeállításaToolStripMenuItem_Click()
         End If
@@ -521,7 +520,7 @@ Partial Public Class Form1
         Button1_Activate()
     End Sub
 
-    Private Sub ÖsszesLeállításaToolStripMenuItem_Click()
+    Private Sub ÖsszesLeállításaToolStripMenuItem_Click() Handles ÖsszesLeállításaToolStripMenuItem.Click
         Dim Col As Integer
         For Col = 0 To ListView1.Items.Count - 1
             ListView1.Items(Col).Selected = True
@@ -540,7 +539,7 @@ Partial Public Class Form1
     Private Sub TulajdonsáToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TulajdonsáToolStripMenuItem.Click
         FileProps.Show()
     End Sub
-    Public Sub DataGetFőablakToolStripMenuItem_Click()
+    Public Sub DataGetFőablakToolStripMenuItem_Click() Handles DataGetFőablakToolStripMenuItem.Click
         ' With Option Strict Off, the stored Integer is converted to a FormWindowState on
         ' assignment.
         Me.WindowState = PrevWindowsStat

@@ -103,7 +103,7 @@ Partial Public Class Form1
 #End Region
 
 #Region "ListButtons"
-    Public Sub Button1_Activate()
+    Public Sub Button1_Activate() Handles Button1.Activate
         Dim a, b As Integer
         a = ListView1.Items(ListView1.SelectedIndices(0)).Index
         ' The selection is treated as one contiguous range, from the first selected index over
@@ -126,7 +126,7 @@ Partial Public Class Form1
         ListViewUpdate()
         Allapot()
     End Sub
-    Private Sub Button2_Activate()
+    Private Sub Button2_Activate() Handles Button2.Activate
         Dim a, b As Integer
         If Not ListView1.SelectedItems.Count = 0 Then
             a = ListView1.Items(ListView1.SelectedIndices(0)).Index
@@ -171,11 +171,11 @@ Partial Public Class Form1
         ListViewUpdate()
         Allapot()
     End Sub
-    Private Sub Button3_Activate()
+    Private Sub Button3_Activate() Handles Button3.Activate
         AddLinks.Show()
         AddLinks.Activate()
     End Sub
-    Private Sub Button4_Activate()
+    Private Sub Button4_Activate() Handles Button4.Activate
         If ListViewFront = 1 Then
             ' Button2_Activate works on the same ListView1 selection, so threads of the rows about
             ' to be moved are aborted before the rows vanish.
@@ -205,7 +205,7 @@ Partial Public Class Form1
         End If
         Allapot()
     End Sub
-    Private Sub Button5_Activate()
+    Private Sub Button5_Activate() Handles Button5.Activate
         Dim IndexMatrix As ListView.SelectedIndexCollection
         Dim deadList As Object
         IndexMatrix = ListView1.SelectedIndices()
@@ -220,7 +220,7 @@ Partial Public Class Form1
             End If
         Next
     End Sub
-    Private Sub Button6_Activate()
+    Private Sub Button6_Activate() Handles Button6.Activate
         Dim IndexMatrix As ListView.SelectedIndexCollection
         Dim deadList As Object
         IndexMatrix = ListView1.SelectedIndices()
@@ -235,7 +235,7 @@ Partial Public Class Form1
             End If
         Next
     End Sub
-    Private Sub Button7_Activate()
+    Private Sub Button7_Activate() Handles Button7.Activate
         Dim dd As String
         Select Case ListViewFront
             Case Is = 1
@@ -295,7 +295,7 @@ Partial Public Class Form1
     Private Sub Button9_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button9.Activate
         LinkChecker.Show()
     End Sub
-    Private Sub Button10_Activate()
+    Private Sub Button10_Activate() Handles Button10.Activate
         Dim dir, d As String
         Dim FileReader As StreamReader
         Dim rOpen As Boolean
@@ -373,7 +373,7 @@ Partial Public Class Form1
         End If
         ListViewUpdate()
     End Sub
-    Private Sub Button11_Activate()
+    Private Sub Button11_Activate() Handles Button11.Activate
         Dim dir As String
         ' Captured before the dialog so DataGet.lft is read from this folder even if the dialog
         ' changes the current directory.
@@ -407,7 +407,7 @@ Partial Public Class Form1
     Private Sub Button14_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button14.Activate
         About.Show()
     End Sub
-    Private Sub Button15_Activate()
+    Private Sub Button15_Activate() Handles Button15.Activate
         SettingsTab = 0
         Settings.Show()
     End Sub
@@ -435,7 +435,7 @@ Partial Public Class Form1
         RSSFeed.ComboBox1.Enabled = True
         RSSFeed.Show()
     End Sub
-    Private Sub Button22_Activate()
+    Private Sub Button22_Activate() Handles Button22.Activate
         Dim IndexMatrix As ListView.SelectedIndexCollection
         Dim deadList As Object
         Dim s As Integer
@@ -453,7 +453,7 @@ Partial Public Class Form1
             End If
         Next
     End Sub
-    Private Sub Button23_Activate()
+    Private Sub Button23_Activate() Handles Button23.Activate
         Dim IndexMatrix As ListView.SelectedIndexCollection
         Dim deadList As Object
         Dim s As Integer

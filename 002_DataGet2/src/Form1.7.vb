@@ -22,9 +22,9 @@ Partial Class Form1
             ' ScheuldeMode 0 checks ScheuldeDays against the weekday; any other value uses the
             ' ScheuldeStartDate to ScheuldeStopDate range.
             If ScheuldeMode = 0 Then
-                ' DayOfWeek gives Sunday = 0 through Saturday = 6, so ScheuldeDays needs at least
-                ' seven entries.
-                If ScheuldeDays(My.Computer.Clock.LocalTime.DayOfWeek) = True Then
+                ' ScheuldeDays(1) to ScheuldeDays(7) hold Monday to Sunday, as Settings stores
+                ' them. DayOfWeek gives Sunday = 0 through Saturday = 6, so Sunday is moved to 7.
+                If ScheuldeDays((My.Computer.Clock.LocalTime.DayOfWeek + 6) Mod 7 + 1) = True Then
                     If ScheuldeStarted = False Then
                         ' Equal start and stop times mean there is no time window, so downloads
                         ' start as soon as the day matches. Exit Sub skips the window check below.
@@ -39,7 +39,7 @@ Partial Class Form1
                         End If
                         ' TimeOfDay.ToString gives "hh:mm:ss.fffffff". Cutting at the "." leaves
                         ' "hh:mm:ss", for example "09:05:30".
-                        Dim Ido As String = Left(My.Computer.Clock.LocalTime.TimeOfDay.ToString, InStr(My.Computer.Clock.LocalTime.TimeOfDay.ToString, ".") - 1)
+                        Dim Ido As String = Strings.Left(My.Computer.Clock.LocalTime.TimeOfDay.ToString, InStr(My.Computer.Clock.LocalTime.TimeOfDay.ToString, ".") - 1)
                         ' Both sides are zero-padded "hh:mm:ss" strings, so string order matches
                         ' clock order: "09:05:30" < "10:00:00". The window includes the start time
                         ' and excludes the stop time.
@@ -55,7 +55,7 @@ Partial Class Form1
                         ' With equal times, a started schedule is never stopped by the clock. It
                         ' stops only when the day is no longer selected.
                         If ScheuldeStartTime <> ScheuldeStopTime Then
-                            Dim Ido As String = Left(My.Computer.Clock.LocalTime.TimeOfDay.ToString, InStr(My.Computer.Clock.LocalTime.TimeOfDay.ToString, ".") - 1)
+                            Dim Ido As String = Strings.Left(My.Computer.Clock.LocalTime.TimeOfDay.ToString, InStr(My.Computer.Clock.LocalTime.TimeOfDay.ToString, ".") - 1)
                             ' The stop happens only once the time is strictly past the stop time,
                             ' so it fires from the second after ScheuldeStopTime.
                             If Ido > ScheuldeStopTime.TimeOfDay.ToString Then
@@ -95,7 +95,7 @@ Partial Class Form1
                             ScheuldeStarted = True
                             Exit Sub
                         End If
-                        Dim Ido As String = Left(My.Computer.Clock.LocalTime.TimeOfDay.ToString, InStr(My.Computer.Clock.LocalTime.TimeOfDay.ToString, ".") - 1)
+                        Dim Ido As String = Strings.Left(My.Computer.Clock.LocalTime.TimeOfDay.ToString, InStr(My.Computer.Clock.LocalTime.TimeOfDay.ToString, ".") - 1)
                         If Ido >= ScheuldeStartTime.TimeOfDay.ToString And Ido < ScheuldeStopTime.TimeOfDay.ToString Then
                             ÖsszesIndításaToolStripMenuItem_Click()
                             NotifyIcon1.BalloonTipTitle = "DataGet - Időzító"

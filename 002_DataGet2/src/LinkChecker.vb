@@ -87,7 +87,7 @@ Public Class LinkChecker
                 Else
                     ' Only collected text longer than four characters is checked.
                     If Len(temp) > 4 Then
-                        If temp(0) = vbLf Then temp = Right(temp, Len(temp) - 1)
+                        If temp(0) = vbLf Then temp = Strings.Right(temp, Len(temp) - 1)
                         module2.Main(temp)
                         Inv = AddressOf Me.ListBoxInsert
                         ' Invoke waits for the UI thread, so isAlive is read before the next Main

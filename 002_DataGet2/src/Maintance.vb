@@ -69,10 +69,10 @@ Public Class Maintance
         Dim i As Integer
         For i = 0 To ListBox1.Items.Count - 1
             Time = 0
-            Main(CStr(ListBox1.Items.Item(i)))
+            LinkExtractor.Main(CStr(ListBox1.Items.Item(i)))
             ' downloadlink is read right after Main has run for this list entry. The partial data
             ' goes to tempfile, which Button2_Click deletes.
-            WebClient1.DownloadFileAsync(New Uri(downloadlink), tempfile)
+            WebClient1.DownloadFileAsync(New Uri(LinkExtractor.downloadlink), tempfile)
             ' Each link is only downloaded for about 5 seconds and then cancelled. Starting the
             ' download is the point, so a run takes roughly 5 seconds per link.
             Sleep(5000)
@@ -102,8 +102,8 @@ Public Class Maintance
                 Else
                     If CStr(buffer2(0)) = "h" Then
                         If InStr(buffer2, "http://data.hu/get/") = 1 Then
-                            If Right(buffer2, 5) = ".html" Then
-                                buffer2 = Left(buffer2, InStr(buffer2, ".html") - 1)
+                            If Strings.Right(buffer2, 5) = ".html" Then
+                                buffer2 = Strings.Left(buffer2, InStr(buffer2, ".html") - 1)
                             End If
                             ListBox1.Items.Add(buffer2)
                         Else
@@ -115,8 +115,8 @@ Public Class Maintance
                             temptext += buffer2(i)
                         Next
                         If InStr(temptext, "http://data.hu/get/") = 1 Then
-                            If Right(temptext, 5) = ".html" Then
-                                temptext = Left(temptext, InStr(temptext, ".html") - 1)
+                            If Strings.Right(temptext, 5) = ".html" Then
+                                temptext = Strings.Left(temptext, InStr(temptext, ".html") - 1)
                             End If
                             ListBox1.Items.Add(temptext)
                         Else
@@ -129,8 +129,8 @@ Public Class Maintance
             ' The last line has no closing CR, so it is checked here after the loop.
             If CStr(buffer2(0)) = "h" Then
                 If InStr(buffer2, "http://data.hu/get/") = 1 Then
-                    If Right(buffer2, 5) = ".html" Then
-                        buffer2 = Left(buffer2, InStr(buffer2, ".html") - 1)
+                    If Strings.Right(buffer2, 5) = ".html" Then
+                        buffer2 = Strings.Left(buffer2, InStr(buffer2, ".html") - 1)
                     End If
                     ListBox1.Items.Add(buffer2)
                 Else
@@ -142,8 +142,8 @@ Public Class Maintance
                     temptext += buffer2(i)
                 Next
                 If InStr(temptext, "http://data.hu/get/") = 1 Then
-                    If Right(temptext, 5) = ".html" Then
-                        temptext = Left(temptext, InStr(temptext, ".html") - 1)
+                    If Strings.Right(temptext, 5) = ".html" Then
+                        temptext = Strings.Left(temptext, InStr(temptext, ".html") - 1)
                     End If
                     ListBox1.Items.Add(temptext)
                 Else
@@ -225,5 +225,7 @@ Public Class Maintance
         Form1.Activate()
     End Sub
 
-    Private Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Private Sub Sleep(ByVal dwMilliseconds As Long)
+        Threading.Thread.Sleep(CInt(dwMilliseconds))
+    End Sub
 End Class

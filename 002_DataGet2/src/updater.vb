@@ -30,7 +30,7 @@ Public Class Updater
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Form1.ListView1.Items.Insert(0, Trim(body), 0)
+        Form1.ListView1.Items.Insert(0, Trim(module1.body), 0)
         With Form1.ListView1.Items(0).SubItems
             .Add(" ")
             .Add("Szünetel")
