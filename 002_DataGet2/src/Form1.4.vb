@@ -242,9 +242,9 @@ NEWDL:
             ' For example, 1,000 bytes on disk plus 4,000 remaining gives 5,000.
             realfilesize = response.ContentLength + lenghtofdownload
         End If
-        ' The drive is taken from the first character of the folder, so the folder must start with
-        ' a drive letter. The total size is compared, not just the remaining bytes.
-        If CheckFreeSpaceBeforeDL And realfilesize > My.Computer.FileSystem.GetDriveInfo(Strings.Left(downloadway, 1)).AvailableFreeSpace Then
+        ' Only with CheckFreeSpaceBeforeDL on is the drive taken from the first character of the
+        ' folder, which must then start with a drive letter. The total size is compared.
+        If CheckFreeSpaceBeforeDL AndAlso realfilesize > My.Computer.FileSystem.GetDriveInfo(Strings.Left(downloadway, 1)).AvailableFreeSpace Then
             ev = New Deadlinks(AddressOf HalottLink)
             Me.Invoke(ev, mit, False, CurrentThread.Name)
             MsgBox("Nincs elég szabad hely a letöltéshez a " + Strings.Left(downloadway, 1) + ": meghajtón!")

@@ -37,7 +37,9 @@ Module WebHost
         Try
             Using stream As NetworkStream = client.GetStream()
                 Dim reader As New StreamReader(stream, Encoding.ASCII)
-                Dim request As String() = reader.ReadLine().Split(" "c)
+                Dim requestLine As String = reader.ReadLine()
+                If requestLine Is Nothing Then Return
+                Dim request As String() = requestLine.Split(" "c)
                 Dim rangeFrom As Long = -1
                 Dim header As String = reader.ReadLine()
                 While header <> ""

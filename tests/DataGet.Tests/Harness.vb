@@ -1,0 +1,118 @@
+Imports System.Net
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' What the tests share: a work folder holding the shipped data files as the current directory,
+''' the stand-in web host as the proxy, the real default Form1, and a message pump.
+''' </summary>
+Public Module Harness
+    Public ReadOnly Site As String = Path.Combine(Path.GetTempPath(), "dataget-site-" & Process.GetCurrentProcess().Id)
+    Private host As Process
+
+    ''' <summary>Starts the web host once on a free port, serving Site, and makes it the proxy.</summary>
+    Public Sub StartHost()
+        If host IsNot Nothing Then Return
+        Directory.CreateDirectory(Site)
+        Dim probe As New Sockets.TcpListener(IPAddress.Loopback, 0)
+        probe.Start()
+        Dim port As Integer = CType(probe.LocalEndpoint, IPEndPoint).Port
+        probe.Stop()
+        host = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "WebHost.exe") & """ """ & Site & """ " & port) With {.UseShellExecute = False})
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() host.Kill()
+        WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", port)
+        WaitUntil(Function()
+                      Try
+                          Using New Sockets.TcpClient("127.0.0.1", port)
+                          End Using
+                          Return True
+                      Catch ex As Sockets.SocketException
+                          Return False
+                      End Try
+                  End Function)
+    End Sub
+
+    ''' <summary>Writes a file the web host serves, under Site.</summary>
+    Public Sub Serve(ByVal name As String, ByVal bytes As Byte())
+        StartHost()
+        Directory.CreateDirectory(Path.GetDirectoryName(Path.Combine(Site, name)))
+        File.WriteAllBytes(Path.Combine(Site, name), bytes)
+    End Sub
+
+    Public Function RandomBytes(ByVal count As Integer) As Byte()
+        Dim bytes(count - 1) As Byte
+        Dim r As New Random(count)
+        r.NextBytes(bytes)
+        Return bytes
+    End Function
+
+    ''' <summary>A fresh folder with the shipped data files, made the current directory.</summary>
+    Public Function NewWorkDir() As String
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "dataget-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        For Each name As String In {"DataGet.ini", "DataGet.lft", "DataGet.his", "DataGet.dli", "DataGet.mte"}
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, name), Path.Combine(dir, name))
+        Next
+        Directory.SetCurrentDirectory(dir)
+        SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        Return dir & "/"
+    End Function
+
+    ''' <summary>Sets line n (1-based) of DataGet.ini in the current directory.</summary>
+    Public Sub SetIni(ByVal n As Integer, ByVal value As String)
+        Dim lines As String() = File.ReadAllLines("DataGet.ini")
+        lines(n - 1) = value
+        File.WriteAllLines("DataGet.ini", lines)
+    End Sub
+
+    ''' <summary>Shows the default Form1 the way My.MyApplication creates it.</summary>
+    Public Function ShowMain() As DataGet2.Form1
+        Dim main As DataGet2.Form1 = DataGet2.My.MyProject.Forms.Form1
+        main.Show()
+        Pump()
+        Return main
+    End Function
+
+    ''' <summary>Drops the default Form1 without closing it, so nothing is saved.</summary>
+    Public Sub DropMain()
+        DataGet2.My.MyProject.Forms.Form1 = Nothing
+        Pump()
+    End Sub
+
+    Public Sub Pump(Optional ByVal rounds As Integer = 5)
+        For i As Integer = 1 To rounds
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Next
+    End Sub
+
+    Public Sub WaitUntil(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 30)
+        Dim clock As Stopwatch = Stopwatch.StartNew()
+        While Not condition() AndAlso clock.Elapsed.TotalSeconds < seconds
+            Pump(1)
+        End While
+        Assert.True(condition(), "timed out")
+    End Sub
+
+    ''' <summary>Closes the next message box titled title, as a person would, and returns its count.</summary>
+    Public Function AnswerMessageBoxes(ByVal title As String) As Func(Of Integer)
+        Dim seen As Integer = 0
+        Dim timer As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                       If f.Text = title Then
+                                           seen += 1
+                                           f.Close()
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+        Return Function() seen
+    End Function
+
+    ''' <summary>The texts of the rows of a list view, columns joined by "|".</summary>
+    Public Function Rows(ByVal list As ListView) As String()
+        Return list.Items.Cast(Of ListViewItem).Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))).ToArray()
+    End Function
+End Module
