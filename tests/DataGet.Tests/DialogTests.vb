@@ -9,7 +9,7 @@ Public Class DialogTests
     Public Sub AddLinksTakesTheClipboardLinksIntoTheQueue()
         NewWorkDir()
         Dim main = ShowMain()
-        Dim linkErrors = AnswerMessageBoxes("Link Hiba")
+        Dim linkErrors = AnswerMessageBoxes("Link Hiba", 2)
         Clipboard.SetText("http://data.hu/get/1/a.zip" & vbCrLf & "not a link" & vbCrLf & "http://data.hu/get/2/b.bin.html")
         main.Button3.PerformActivate()
         Dim dialog As DataGet2.AddLinks = DataGet2.My.MyProject.Forms.AddLinks
@@ -46,7 +46,7 @@ Public Class DialogTests
     <Fact>
     Public Sub BugReportCopiesDescriptionWithVersions()
         NewWorkDir()
-        AnswerMessageBoxes("Hiba jelentése")
+        AnswerMessageBoxes("Hiba jelentése", 1)
         ShowMain().Button26.PerformActivate()
         Dim report As DataGet2.BugReport = DataGet2.My.MyProject.Forms.BugReport
         report.TextBox1.Text = "Elakad a letöltés."

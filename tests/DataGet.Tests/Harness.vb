@@ -95,8 +95,8 @@ Public Module Harness
         Assert.True(condition(), "timed out")
     End Sub
 
-    ''' <summary>Closes the next message box titled title, as a person would, and returns its count.</summary>
-    Public Function AnswerMessageBoxes(ByVal title As String) As Func(Of Integer)
+    ''' <summary>Closes up to count message boxes titled title, as a person would; returns how many it closed.</summary>
+    Public Function AnswerMessageBoxes(ByVal title As String, ByVal count As Integer) As Func(Of Integer)
         Dim seen As Integer = 0
         Dim timer As New Windows.Forms.Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
@@ -104,12 +104,34 @@ Public Module Harness
                                        If f.Text = title Then
                                            seen += 1
                                            f.Close()
+                                           If seen = count Then timer.Stop()
                                        End If
                                    Next
                                End Sub
         timer.Start()
         Return Function() seen
     End Function
+
+    ''' <summary>Answers the file dialog titled title with the file name, as a person would.</summary>
+    Public Sub AnswerFileDialog(ByVal title As String, ByVal fileName As String)
+        Dim timer As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   Dim dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Text = title)
+                                   If dialog Is Nothing Then Return
+                                   timer.Stop()
+                                   Dim all As New List(Of Control)
+                                   Dim walk As Action(Of Control) = Sub(c)
+                                                                        all.Add(c)
+                                                                        For Each child As Control In c.Controls
+                                                                            walk(child)
+                                                                        Next
+                                                                    End Sub
+                                   walk(dialog)
+                                   all.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
+                                   all.OfType(Of Button).First(Function(b) b.Text.Contains("Open") OrElse b.Text.Contains("Save")).PerformClick()
+                               End Sub
+        timer.Start()
+    End Sub
 
     ''' <summary>The texts of the rows of a list view, columns joined by "|".</summary>
     Public Function Rows(ByVal list As ListView) As String()

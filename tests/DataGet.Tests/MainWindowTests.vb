@@ -96,4 +96,33 @@ Public Class MainWindowTests
         Assert.Equal(File.ReadAllBytes(Path.Combine(Site, "n.zip")), File.ReadAllBytes(dir & "Downloads/n(1).zip"))
         Assert.Equal("my note", File.ReadAllText(dir & "Downloads/n(1).zip.txt").Trim())
     End Sub
+    <Fact>
+    Public Sub ImportReadsBothFormatsAndReportsBadLines()
+        Dim dir As String = NewWorkDir()
+        File.WriteAllLines(dir & "old.lft", {"http://data.hu/get/1/a.zip|5%|1 MB|50 KB|D/|note"})
+        File.WriteAllLines(dir & "links.txt", {"http://data.hu/get/2/b.bin", "rossz sor"})
+        Dim main = ShowMain()
+        Dim linkErrors = AnswerMessageBoxes("Link Hiba", 1)
+        AnswerFileDialog("Link lista importálása", dir & "old.lft")
+        main.Button10.PerformActivate()
+        main.OpenFileDialog1.FilterIndex = 3
+        AnswerFileDialog("Link lista importálása", dir & "links.txt")
+        main.Button10.PerformActivate()
+        Assert.Equal({"http://data.hu/get/1/a.zip|5%|Szünetel|1 MB|50 KB| | |D/|note", "http://data.hu/get/2/b.bin|0%|Szünetel| | | | |Downloads/| "}, Rows(main.ListView1))
+        Assert.Equal(1, linkErrors())
+    End Sub
+
+    <Fact>
+    Public Sub ManualColumnWidthsSurviveARestart()
+        NewWorkDir()
+        SetIni(66, "False")
+        SetIni(33, "111")
+        Dim main = ShowMain()
+        Assert.Equal(111, main.ListView1.Columns(0).Width)
+        main.ListView1.Columns(5).Width = 77
+        main.Close()
+        DropMain()
+        main = ShowMain()
+        Assert.Equal({111, 77}, {main.ListView1.Columns(0).Width, main.ListView1.Columns(5).Width})
+    End Sub
 End Class
