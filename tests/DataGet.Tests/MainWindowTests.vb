@@ -16,6 +16,11 @@ Public Class MainWindowTests
         Assert.Equal({"http://data.hu/get/3/c.zip|5 MB|Sikeresen letöltve", "http://data.hu/get/4/d.zip|0 KB|Halott/Nem létező Link"}, Rows(main.ListView2))
         Assert.Equal({"http://data.hu/get/5/e.zip", "http://data.hu/get/6/f.zip"}, Rows(main.ListView3))
         Assert.Equal("2 fájl, 0 töltődik", main.Label1.Text)
+        Dim saved As String() = {"DataGet.lft", "DataGet.his", "DataGet.dli"}.Select(Function(f) File.ReadAllText(f)).ToArray()
+        File.WriteAllText("DataGet.ini", "")
+        main.Close()
+        Assert.Equal(saved, {"DataGet.lft", "DataGet.his", "DataGet.dli"}.Select(Function(f) File.ReadAllText(f)))
+        Assert.Equal(77, File.ReadAllLines("DataGet.ini").Length)
     End Sub
 
     Private Shared Sub AddRow(ByVal main As DataGet2.Form1, ByVal link As String, Optional ByVal note As String = " ")
@@ -124,5 +129,105 @@ Public Class MainWindowTests
         DropMain()
         main = ShowMain()
         Assert.Equal({111, 77}, {main.ListView1.Columns(0).Width, main.ListView1.Columns(5).Width})
+    End Sub
+    Private Shared Function Links(ByVal list As ListView) As String()
+        Return list.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub DeleteMovesRowsToDeletedLinksThenRemovesThem()
+        NewWorkDir()
+        File.WriteAllLines("DataGet.lft", {"http://data.hu/get/1/a|0%| | |D/| ", "http://data.hu/get/2/b|0%| | |D/| "})
+        Dim main = ShowMain()
+        main.ListView1.Items(1).Selected = True
+        main.Button4.PerformActivate()
+        Assert.Equal({"http://data.hu/get/1/a"}, Links(main.ListView1))
+        Assert.Equal({"http://data.hu/get/2/b"}, Links(main.ListView3))
+        main.TreeView1.SelectedNode = main.TreeView1.Nodes(0).Nodes(1)
+        main.ListView3.Items(0).Selected = True
+        main.Button4.PerformActivate()
+        Assert.Empty(Links(main.ListView3))
+    End Sub
+
+    <Fact>
+    Public Sub MoveButtonsReorderTheQueue()
+        NewWorkDir()
+        File.WriteAllLines("DataGet.lft", {"a|0%| | |D/| ", "b|0%| | |D/| ", "c|0%| | |D/| ", "d|0%| | |D/| "})
+        Dim main = ShowMain()
+        main.ListView1.Items(2).Selected = True
+        main.Button5.PerformActivate()
+        Assert.Equal({"a", "c", "b", "d"}, Links(main.ListView1))
+        main.Button6.PerformActivate()
+        Assert.Equal({"a", "b", "c", "d"}, Links(main.ListView1))
+        main.Button22.PerformActivate()
+        Assert.Equal({"c", "a", "b", "d"}, Links(main.ListView1))
+        main.Button23.PerformActivate()
+        Assert.Equal({"a", "b", "d", "c"}, Links(main.ListView1))
+    End Sub
+
+    <Fact>
+    Public Sub CopyAndExportGiveTheLinks()
+        Dim dir As String = NewWorkDir()
+        File.WriteAllLines("DataGet.lft", {"http://data.hu/get/1/a|0%| | |D/| ", "http://data.hu/get/2/b|0%| | |D/|n"})
+        Dim main = ShowMain()
+        main.ListView1.Items(0).Selected = True
+        main.ListView1.Items(1).Selected = True
+        main.Button7.PerformActivate()
+        Assert.Equal("http://data.hu/get/1/a" & vbNewLine & "http://data.hu/get/2/b", Clipboard.GetText())
+        AnswerFileDialog("Link lista exportálása", dir & "list.lft")
+        main.Button11.PerformActivate()
+        Assert.Equal({"http://data.hu/get/1/a|0%| | |D/| ", "http://data.hu/get/2/b|0%| | |D/|n"}, File.ReadAllLines(dir & "list.lft"))
+        main.SaveFileDialog1.FilterIndex = 3
+        AnswerFileDialog("Link lista exportálása", dir & "list.txt")
+        main.Button11.PerformActivate()
+        Assert.Equal({"http://data.hu/get/1/a", "http://data.hu/get/2/b"}, File.ReadAllLines(dir & "list.txt"))
+    End Sub
+
+    <Fact>
+    Public Sub DraggingRowsOntoTheTreeMovesThemBetweenLists()
+        NewWorkDir()
+        File.WriteAllLines("DataGet.his", {"http://data.hu/get/3/c|5 MB|Sikeresen letöltve"})
+        Dim main = ShowMain()
+        main.TreeView1.SelectedNode = main.TreeView1.Nodes(0).Nodes(0)
+        main.ListView2.Items(0).Selected = True
+        Dim target As TreeNode = main.TreeView1.Nodes(0)
+        Dim point As Point = main.TreeView1.PointToScreen(New Point(target.Bounds.X + 5, target.Bounds.Y + 5))
+        Dim drop As New DragEventArgs(New DataObject(DataFormats.StringFormat, main.GetItemText(main.ListView2)), 0, point.X, point.Y, DragDropEffects.Move, DragDropEffects.Move)
+        GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main.TreeView1, {drop})
+        Assert.Empty(Links(main.ListView2))
+        Assert.Equal({"http://data.hu/get/3/c|0%|Szünetel| | | | |Downloads/| "}, Rows(main.ListView1))
+    End Sub
+
+    <Fact>
+    Public Sub RibbonSettingsTabAndTrayMenuChangeTheWindow()
+        NewWorkDir()
+        Dim main = ShowMain()
+        Dim header As Control = main.Ribbon1.Controls.OfType(Of FlowLayoutPanel).First(Function(p) TypeOf p IsNot Divelements.SandRibbon.RibbonTab)
+        header.Controls.OfType(Of Button).First(Function(b) b.Text = "Beállítások").PerformClick()
+        Pump()
+        Assert.True(main.RibbonTab3.Visible)
+        main.CheckBox3.Checked = True
+        main.WindowsComboBox1.SelectedIndex = 2
+        main.WindowsComboBox2.SelectedIndex = 3
+        Assert.Equal({True, True}, {main.WatchClipboard, main.AfterDownload})
+        Assert.Equal({3, 2}, {main.SimDownloads, main.AfterDownloadDoWhat})
+        main.WindowState = FormWindowState.Minimized
+        main.DataGetFőablakToolStripMenuItem.PerformClick()
+        Assert.Equal(FormWindowState.Normal, main.WindowState)
+    End Sub
+
+    <Fact>
+    Public Sub FinishedFileOfAListedTypeGoesToTheVirusChecker()
+        Dim dir As String = NewWorkDir()
+        Serve("v.bin", RandomBytes(2000))
+        SetIni(9, "/bin/cp")
+        SetIni(10, "%1 checked.bin")
+        SetIni(11, ".exe|.bin")
+        SetIni(75, "True")
+        Dim main = ShowMain()
+        AddRow(main, "http://data.hu/get/6/v.bin")
+        StartAll(main)
+        WaitUntil(Function() File.Exists(dir & "checked.bin") AndAlso New FileInfo(dir & "checked.bin").Length = 2000)
+        Assert.Equal(File.ReadAllBytes(Path.Combine(Site, "v.bin")), File.ReadAllBytes(dir & "checked.bin"))
     End Sub
 End Class

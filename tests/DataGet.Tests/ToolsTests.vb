@@ -1,3 +1,5 @@
+Imports System.Text
+
 Public Class ToolsTests
     Implements IDisposable
 
@@ -51,5 +53,27 @@ Public Class ToolsTests
         maintenance.Button2.PerformClick()
         Assert.False(File.Exists(dir & "Downloads/mtcetempfile.tmp"))
         Assert.Equal({"http://data.hu/get/5/m.zip"}, File.ReadAllLines(dir & "DataGet.mte"))
+    End Sub
+
+    <Fact>
+    Public Sub RssReaderShowsTheFeedAndReportsAChangedFirstItem()
+        NewWorkDir()
+        Dim feed = Function(first As String) Encoding.UTF8.GetBytes(
+            "<?xml version=""1.0""?><rss version=""2.0""><channel><title>PC</title><link>http://www.pirateclub.hu/</link><description>d</description>" &
+            "<item><title>" & first & "</title><link>http://www.pirateclub.hu/1</link><description>one</description></item>" &
+            "<item><title>Second</title><link>http://www.pirateclub.hu/2</link><description>two</description></item></channel></rss>")
+        Serve("www.pirateclub.hu/index.php_act=rssout_id=2", feed("First"))
+        Dim main = ShowMain()
+        main.Button21.PerformActivate()
+        Dim reader As DataGet2.RSSFeed = DataGet2.My.MyProject.Forms.RSSFeed
+        WaitUntil(Function() reader.DataGridView1.Rows.Count >= 2)
+        Assert.Equal({"First", "http://www.pirateclub.hu/1", "one"}, {0, 1, 2}.Select(Function(c) CStr(reader.DataGridView1.Item(c, 0).Value)))
+        Assert.Equal("Second", reader.DataGridView1.Item(0, 1).Value)
+        reader.Button2_Click()
+        Assert.False(reader.Visible)
+        Serve("www.pirateclub.hu/index.php_act=rssout_id=2", feed("Newest"))
+        reader.Timer1.Interval = 100
+        WaitUntil(Function() main.NotifyIcon1.BalloonTipTitle = "DataGet - RSS tartalomváltozás")
+        Assert.Equal("Newest" & vbNewLine & "http://www.pirateclub.hu/1", main.NotifyIcon1.BalloonTipText)
     End Sub
 End Class
