@@ -263,7 +263,7 @@ Public Class RibbonChunk
     Public Property ItemSpacing As Integer
     Private ReadOnly itemPanel As New WF.FlowLayoutPanel With {.AutoSize = True, .WrapContents = False}
     Private ReadOnly caption As New WF.Label With {.AutoSize = True, .ForeColor = SystemColors.GrayText}
-    Private ReadOnly furtherButton As New WF.Button With {.Text = "...", .Width = 24, .Height = 18}
+    Private ReadOnly furtherButton As New WF.Button With {.Text = "...", .Width = 28, .Height = 22}
     Public ReadOnly Items As New WidgetCollection(itemPanel)
     Public Sub New()
         FlowDirection = WF.FlowDirection.TopDown
@@ -336,6 +336,7 @@ Public Class RibbonTab
     Public ReadOnly Chunks As New WidgetCollection(Me)
     Public Sub New()
         WrapContents = False
+        AutoScroll = True
     End Sub
 End Class
 
@@ -357,6 +358,8 @@ Public Class Ribbon
 
     Public Sub New()
         Dock = WF.DockStyle.Top
+        ' Room for the header, a chunk of three rows and the tab's scroll bar.
+        MinimumSize = New Size(0, 170)
         header.Controls.Add(menuButton)
         Controls.Add(header)
         AddHandler menuButton.Click, AddressOf ShowApplicationMenu

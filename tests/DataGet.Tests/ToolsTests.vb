@@ -76,4 +76,24 @@ Public Class ToolsTests
         WaitUntil(Function() main.NotifyIcon1.BalloonTipTitle = "DataGet - RSS tartalomváltozás")
         Assert.Equal("Newest" & vbNewLine & "http://www.pirateclub.hu/1", main.NotifyIcon1.BalloonTipText)
     End Sub
+
+    <Fact>
+    Public Sub GraphZoneFollowsTheSettingsAndShowsRunningDownloads()
+        NewWorkDir()
+        Serve("g.bin", RandomBytes(400000))
+        File.WriteAllLines("DataGet.lft", {"http://data.hu/get/7/g.bin|0%| | |Downloads/| "})
+        SetIni(45, "10")
+        SetIni(76, "True")
+        Dim main = ShowMain()
+        main.CheckBox6.Checked = True
+        Dim zone As DataGet2.GraphZone = DataGet2.My.MyProject.Forms.GraphZone
+        Assert.True(zone.Visible)
+        Assert.Equal({New Point(200, 200), Color.FromArgb(-16777216)}, {CObj(zone.Location), zone.BackColor})
+        Assert.Equal(0.8, zone.Opacity, 2)
+        main.ListView1.Items(0).Selected = True
+        main.Button1.PerformActivate()
+        WaitUntil(Function() zone.Label1.Text.EndsWith("%"))
+        main.Button2.PerformActivate()
+        Assert.True(main.ShowGraphZone)
+    End Sub
 End Class
