@@ -16,6 +16,8 @@ Public Class DialogTests
         dialog.Button2_Click()
         dialog.Button2_Click()
         Assert.Equal(2, linkErrors())
+        Clipboard.Clear()
+        dialog.Button2_Click()
         dialog.TextBox1.Text = "jegyzet"
         dialog.Button1.PerformClick()
         Assert.Equal({"http://data.hu/get/1/a.zip|0%|Szünetel| | | | |Downloads/|jegyzet", "http://data.hu/get/2/b.bin|0%|Szünetel| | | | |Downloads/|jegyzet"}, Rows(main.ListView1))
@@ -73,5 +75,16 @@ Public Class DialogTests
         DropMain()
         main = ShowMain()
         Assert.Equal({"Other/", "3", "True", "proxy.test"}, {main.Target, CStr(main.SimDownloads), CStr(main.ScheuldeDays(7)), main.ProxyServerIP})
+    End Sub
+
+    <Fact>
+    Public Sub WatchedClipboardLinkOpensAddLinks()
+        NewWorkDir()
+        SetIni(53, "True")
+        Dim main = ShowMain()
+        Clipboard.SetText("http://data.hu/get/8/w.zip")
+        Dim dialog As DataGet2.AddLinks = DataGet2.My.MyProject.Forms.AddLinks
+        WaitUntil(Function() dialog.ListBox1.Items.Count = 1)
+        Assert.Equal("http://data.hu/get/8/w.zip", dialog.ListBox1.Items(0))
     End Sub
 End Class

@@ -9,19 +9,24 @@ Imports System.Threading
 ''' </summary>
 Public Module Harness
     Public ReadOnly Site As String = Path.Combine(Path.GetTempPath(), "dataget-site-" & Process.GetCurrentProcess().Id)
-    Private host As Process
+    Private hostPort As Integer
 
     ''' <summary>Starts the web host once on a free port, serving Site, and makes it the proxy.</summary>
     Public Sub StartHost()
-        If host IsNot Nothing Then Return
-        Directory.CreateDirectory(Site)
+        If hostPort <> 0 Then Return
+        hostPort = LaunchHost(Site)
+        WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", hostPort)
+    End Sub
+
+    ''' <summary>Starts a web host serving folder on a free port, and returns the port.</summary>
+    Public Function LaunchHost(ByVal folder As String) As Integer
+        Directory.CreateDirectory(folder)
         Dim probe As New Sockets.TcpListener(IPAddress.Loopback, 0)
         probe.Start()
         Dim port As Integer = CType(probe.LocalEndpoint, IPEndPoint).Port
         probe.Stop()
-        host = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "WebHost.exe") & """ """ & Site & """ " & port) With {.UseShellExecute = False})
+        Dim host As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "WebHost.exe") & """ """ & folder & """ " & port) With {.UseShellExecute = False})
         AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() host.Kill()
-        WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", port)
         WaitUntil(Function()
                       Try
                           Using New Sockets.TcpClient("127.0.0.1", port)
@@ -31,7 +36,8 @@ Public Module Harness
                           Return False
                       End Try
                   End Function)
-    End Sub
+        Return port
+    End Function
 
     ''' <summary>Writes a file the web host serves, under Site.</summary>
     Public Sub Serve(ByVal name As String, ByVal bytes As Byte())

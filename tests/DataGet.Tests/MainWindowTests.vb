@@ -211,6 +211,10 @@ Public Class MainWindowTests
         main.WindowsComboBox2.SelectedIndex = 3
         Assert.Equal({True, True}, {main.WatchClipboard, main.AfterDownload})
         Assert.Equal({3, 2}, {main.SimDownloads, main.AfterDownloadDoWhat})
+        main.Button25.PerformActivate()
+        main.Slider1.Value = 5
+        Assert.Equal({True, True}, {main.SpeedLimitEnabled, main.Slider1.Visible})
+        Assert.Equal({"5", "Sebességkorlát: 5KB/s"}, {CStr(main.SpeedLimitSlider), main.Slider1.Text})
         main.WindowState = FormWindowState.Minimized
         main.DataGetFőablakToolStripMenuItem.PerformClick()
         Assert.Equal(FormWindowState.Normal, main.WindowState)
@@ -229,5 +233,22 @@ Public Class MainWindowTests
         StartAll(main)
         WaitUntil(Function() File.Exists(dir & "checked.bin") AndAlso New FileInfo(dir & "checked.bin").Length = 2000)
         Assert.Equal(File.ReadAllBytes(Path.Combine(Site, "v.bin")), File.ReadAllBytes(dir & "checked.bin"))
+    End Sub
+
+    <Fact>
+    Public Sub DownloadGoesThroughTheProxyOfTheSettings()
+        Dim dir As String = NewWorkDir()
+        Serve("p.bin", RandomBytes(3000))
+        Dim proxySite As String = Path.Combine(Site, "proxy")
+        Dim port As Integer = LaunchHost(proxySite)
+        File.WriteAllBytes(Path.Combine(proxySite, "p.bin"), RandomBytes(4000))
+        SetIni(12, "127.0.0.1")
+        SetIni(13, CStr(port))
+        SetIni(77, "True")
+        Dim main = ShowMain()
+        AddRow(main, "http://data.hu/get/5/p.bin")
+        StartAll(main)
+        WaitUntil(Function() main.ListView1.Items.Count = 0)
+        Assert.Equal(File.ReadAllBytes(Path.Combine(proxySite, "p.bin")), File.ReadAllBytes(dir & "Downloads/p.bin"))
     End Sub
 End Class
