@@ -4,9 +4,6 @@
 ' only records the request as a line on standard output and reports success (0).
 Module Wmi
     Public Function GetObject(ByVal PathName As String) As Object
-        If Not PathName.StartsWith("Winmgmts:", StringComparison.OrdinalIgnoreCase) Then
-            Return Interaction.GetObject(PathName)
-        End If
         Return New WmiService()
     End Function
 End Module
