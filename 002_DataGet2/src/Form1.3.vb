@@ -10,6 +10,9 @@ Partial Public Class Form1
     ''' executable's folder, so a missing file throws here.
     ''' </summary>
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Mono raises Load again each time ShowInTaskbar rebuilds the window; the state is read once.
+        Static loaded As Boolean
+        If loaded Then Exit Sub Else loaded = True
         ' Lets up to 5 connections per host, above the cap of 3 simultaneous downloads set below.
         ' It only affects service points created after this line.
         System.Net.ServicePointManager.DefaultConnectionLimit = 5

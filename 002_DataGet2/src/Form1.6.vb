@@ -383,7 +383,7 @@ Partial Public Class Form1
         Dim a As DialogResult = SaveFileDialog1.ShowDialog()
         If a = Windows.Forms.DialogResult.OK Then
             If SaveFileDialog1.FilterIndex = 1 Then
-                My.Computer.FileSystem.CopyFile(dir + "\DataGet.lft", SaveFileDialog1.FileName)
+                My.Computer.FileSystem.CopyFile(dir + "\DataGet.lft", SaveFileDialog1.FileName, True)
             End If
             ' With a filter above 1 and an empty list, no file is created. Only column 0 is
             ' written, one link per line.

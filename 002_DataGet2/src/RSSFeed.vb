@@ -51,9 +51,10 @@ Public Class RSSFeed
         End Select
 
         ' ReadXml adds to what the DataSet already holds, so its rows are cleared before each
-        ' fetch.
+        ' fetch. The grid is unbound first, since the worker refills the tables off the UI thread;
+        ' RunWorkerCompleted binds it again.
+        DataGridView1.DataSource = Nothing
         rssData.Clear()
-        DataGridView1.Refresh()
 
         ' Only one fetch runs at a time. A change made while a fetch is running starts no new one.
         If Not BackgroundWorker1.IsBusy() Then
@@ -81,7 +82,10 @@ Public Class RSSFeed
 
         Request = System.Net.WebRequest.Create(mit)
         Try
-            rssData.ReadXml(Request.GetResponse().GetResponseStream)
+            ' The response is closed, so that its connection is free for the next fetch.
+            Using response As System.Net.WebResponse = Request.GetResponse()
+                rssData.ReadXml(response.GetResponseStream)
+            End Using
             arrItemArray = rssData.Tables(1).Rows(0).ItemArray
 
             nTitleIndex = rssData.Tables(1).Columns("title").Ordinal
@@ -131,8 +135,8 @@ Public Class RSSFeed
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
+        DataGridView1.DataSource = Nothing
         rssData.Clear()
-        DataGridView1.Refresh()
 
         If Not BackgroundWorker1.IsBusy() Then
             BackgroundWorker1.RunWorkerAsync()

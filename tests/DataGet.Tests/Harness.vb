@@ -5,11 +5,16 @@ Imports System.Threading
 
 ''' <summary>
 ''' What the tests share: a work folder holding the shipped data files as the current directory,
-''' the stand-in web host as the proxy, the real default Form1, and a message pump.
+''' the stand-in web host as the proxy, the real default Form1, and a message pump. The folders of
+''' a run lie under Root, which is removed with the web hosts when the run ends.
 ''' </summary>
 Public Module Harness
-    Public ReadOnly Site As String = Path.Combine(Path.GetTempPath(), "dataget-site-" & Process.GetCurrentProcess().Id)
+    Public ReadOnly Root As String = Path.Combine(Path.GetTempPath(), "dataget-" & Process.GetCurrentProcess().Id)
+    Public ReadOnly Site As String = Path.Combine(Root, "site")
     Private hostPort As Integer
+    Private ReadOnly hosts As New List(Of Process)
+    Private ReadOnly unanswered As New List(Of String)
+    Private watchdog As Windows.Forms.Timer
 
     ''' <summary>Starts the web host once on a free port, serving Site, and makes it the proxy.</summary>
     Public Sub StartHost()
@@ -18,15 +23,17 @@ Public Module Harness
         WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", hostPort)
     End Sub
 
-    ''' <summary>Starts a web host serving folder on a free port, and returns the port.</summary>
+    ''' <summary>
+    ''' Starts a web host serving folder on a free port, and returns the port. A shell holds it and,
+    ''' once the end of this process closes the shell's input, stops it and removes Root.
+    ''' </summary>
     Public Function LaunchHost(ByVal folder As String) As Integer
         Directory.CreateDirectory(folder)
         Dim probe As New Sockets.TcpListener(IPAddress.Loopback, 0)
         probe.Start()
         Dim port As Integer = CType(probe.LocalEndpoint, IPEndPoint).Port
         probe.Stop()
-        Dim host As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "WebHost.exe") & """ """ & folder & """ " & port) With {.UseShellExecute = False})
-        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() host.Kill()
+        hosts.Add(Process.Start(New ProcessStartInfo("sh", "-c 'mono ""$0"" ""$1"" $2 & read _; kill $!; rm -rf ""$3""' """ & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "WebHost.exe") & """ """ & folder & """ " & port & " """ & Root & """") With {.UseShellExecute = False, .RedirectStandardInput = True}))
         WaitUntil(Function()
                       Try
                           Using New Sockets.TcpClient("127.0.0.1", port)
@@ -53,15 +60,33 @@ Public Module Harness
         Return bytes
     End Function
 
-    ''' <summary>A fresh folder with the shipped data files, made the current directory.</summary>
+    ''' <summary>
+    ''' A fresh folder with the shipped data files, made the current directory. A dialog or message
+    ''' box still open at two checks 10 s apart is one the test does not answer: it is closed, and
+    ''' DropMain fails the test.
+    ''' </summary>
     Public Function NewWorkDir() As String
-        Dim dir As String = Path.Combine(Path.GetTempPath(), "dataget-" & Guid.NewGuid().ToString("N"))
+        Dim dir As String = Path.Combine(Root, Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir)
         For Each name As String In {"DataGet.ini", "DataGet.lft", "DataGet.his", "DataGet.dli", "DataGet.mte"}
             File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, name), Path.Combine(dir, name))
         Next
         Directory.SetCurrentDirectory(dir)
-        SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        WindowsFormsSynchronizationContext.AutoInstall = False
+        SynchronizationContext.SetSynchronizationContext(New ThreadContext())
+        If watchdog IsNot Nothing Then watchdog.Dispose()
+        Dim seen As New List(Of Form)
+        watchdog = New Windows.Forms.Timer With {.Interval = 10000}
+        AddHandler watchdog.Tick, Sub()
+                                      For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o.Modal).ToArray()
+                                          If seen.Contains(f) Then
+                                              unanswered.Add(f.Text)
+                                              f.Close()
+                                          End If
+                                          seen.Add(f)
+                                      Next
+                                  End Sub
+        watchdog.Start()
         Return dir & "/"
     End Function
 
@@ -80,10 +105,13 @@ Public Module Harness
         Return main
     End Function
 
-    ''' <summary>Drops the default Form1 without closing it, so nothing is saved.</summary>
+    ''' <summary>Drops the default Form1 without closing it, so nothing is saved; fails on a dialog left unanswered.</summary>
     Public Sub DropMain()
         DataGet2.My.MyProject.Forms.Form1 = Nothing
         Pump()
+        Dim titles As String() = unanswered.ToArray()
+        unanswered.Clear()
+        Assert.Empty(titles)
     End Sub
 
     Public Sub Pump(Optional ByVal rounds As Integer = 5)
@@ -101,15 +129,19 @@ Public Module Harness
         Assert.True(condition(), "timed out")
     End Sub
 
-    ''' <summary>Closes up to count message boxes titled title, as a person would; returns how many it closed.</summary>
-    Public Function AnswerMessageBoxes(ByVal title As String, ByVal count As Integer) As Func(Of Integer)
+    ''' <summary>
+    ''' Closes up to count message boxes titled title, or presses their button of that text, as a
+    ''' person would; returns how many it answered.
+    ''' </summary>
+    Public Function AnswerMessageBoxes(ByVal title As String, ByVal count As Integer, Optional ByVal button As String = Nothing) As Func(Of Integer)
         Dim seen As Integer = 0
         Dim timer As New Windows.Forms.Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                       If f.Text = title Then
+                                       Dim answer As Button = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) button IsNot Nothing AndAlso b.Text = button)
+                                       If f.Text = title AndAlso (button Is Nothing OrElse answer IsNot Nothing) Then
                                            seen += 1
-                                           f.Close()
+                                           If answer Is Nothing Then f.Close() Else answer.PerformClick()
                                            If seen = count Then timer.Stop()
                                        End If
                                    Next
@@ -118,11 +150,15 @@ Public Module Harness
         Return Function() seen
     End Function
 
-    ''' <summary>Answers the file dialog titled title with the file name, as a person would.</summary>
-    Public Sub AnswerFileDialog(ByVal title As String, ByVal fileName As String)
+    ''' <summary>
+    ''' Answers the file dialog with the file name, as a person would. It opens in the file's
+    ''' folder, since the last folder Mono keeps for its dialogs may be gone.
+    ''' </summary>
+    Public Sub AnswerFileDialog(ByVal fileDialog As FileDialog, ByVal fileName As String)
+        fileDialog.InitialDirectory = Path.GetDirectoryName(fileName)
         Dim timer As New Windows.Forms.Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
-                                   Dim dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Text = title)
+                                   Dim dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Text = fileDialog.Title)
                                    If dialog Is Nothing Then Return
                                    timer.Stop()
                                    Dim all As New List(Of Control)
@@ -138,6 +174,28 @@ Public Module Harness
                                End Sub
         timer.Start()
     End Sub
+
+    ''' <summary>
+    ''' Posts to the thread that made it, as WindowsFormsSynchronizationContext does under .NET. Under
+    ''' Mono that one posts to the first thread that made one, and xunit may run a test on another;
+    ''' so it is not installed by each new control.
+    ''' </summary>
+    Private Class ThreadContext
+        Inherits SynchronizationContext
+        Private ReadOnly target As New Control()
+
+        Public Sub New()
+            target.CreateControl()
+        End Sub
+
+        Public Overrides Sub Post(ByVal d As SendOrPostCallback, ByVal state As Object)
+            target.BeginInvoke(d, state)
+        End Sub
+
+        Public Overrides Function CreateCopy() As SynchronizationContext
+            Return Me
+        End Function
+    End Class
 
     ''' <summary>The texts of the rows of a list view, columns joined by "|".</summary>
     Public Function Rows(ByVal list As ListView) As String()

@@ -108,10 +108,10 @@ Public Class MainWindowTests
         File.WriteAllLines(dir & "links.txt", {"http://data.hu/get/2/b.bin", "rossz sor"})
         Dim main = ShowMain()
         Dim linkErrors = AnswerMessageBoxes("Link Hiba", 1)
-        AnswerFileDialog("Link lista importálása", dir & "old.lft")
+        AnswerFileDialog(main.OpenFileDialog1, dir & "old.lft")
         main.Button10.PerformActivate()
         main.OpenFileDialog1.FilterIndex = 3
-        AnswerFileDialog("Link lista importálása", dir & "links.txt")
+        AnswerFileDialog(main.OpenFileDialog1, dir & "links.txt")
         main.Button10.PerformActivate()
         Assert.Equal({"http://data.hu/get/1/a.zip|5%|Szünetel|1 MB|50 KB| | |D/|note", "http://data.hu/get/2/b.bin|0%|Szünetel| | | | |Downloads/| "}, Rows(main.ListView1))
         Assert.Equal(1, linkErrors())
@@ -174,11 +174,14 @@ Public Class MainWindowTests
         main.ListView1.Items(1).Selected = True
         main.Button7.PerformActivate()
         Assert.Equal("http://data.hu/get/1/a" & vbNewLine & "http://data.hu/get/2/b", Clipboard.GetText())
-        AnswerFileDialog("Link lista exportálása", dir & "list.lft")
+        File.WriteAllText(dir & "list.lft", "old")
+        Dim overwrite = AnswerMessageBoxes("Save", 1, "OK")
+        AnswerFileDialog(main.SaveFileDialog1, dir & "list.lft")
         main.Button11.PerformActivate()
+        Assert.Equal(1, overwrite())
         Assert.Equal({"http://data.hu/get/1/a|0%| | |D/| ", "http://data.hu/get/2/b|0%| | |D/|n"}, File.ReadAllLines(dir & "list.lft"))
         main.SaveFileDialog1.FilterIndex = 3
-        AnswerFileDialog("Link lista exportálása", dir & "list.txt")
+        AnswerFileDialog(main.SaveFileDialog1, dir & "list.txt")
         main.Button11.PerformActivate()
         Assert.Equal({"http://data.hu/get/1/a", "http://data.hu/get/2/b"}, File.ReadAllLines(dir & "list.txt"))
     End Sub
@@ -218,6 +221,24 @@ Public Class MainWindowTests
         main.WindowState = FormWindowState.Minimized
         main.DataGetFőablakToolStripMenuItem.PerformClick()
         Assert.Equal(FormWindowState.Normal, main.WindowState)
+    End Sub
+
+    <Fact>
+    Public Sub MinimizingOffTheTaskbarKeepsTheLists()
+        NewWorkDir()
+        File.WriteAllLines("DataGet.lft", {"a|0%| | |D/| ", "b|0%| | |D/| "})
+        SetIni(51, "True")
+        Dim main = ShowMain()
+        For i As Integer = 1 To 2
+            main.WindowState = FormWindowState.Minimized
+            Pump()
+            Assert.False(main.ShowInTaskbar)
+            main.DataGetFőablakToolStripMenuItem.PerformClick()
+            Pump()
+        Next
+        Assert.Equal({True, True}, {main.Visible, main.ShowInTaskbar})
+        Assert.Equal(FormWindowState.Normal, main.WindowState)
+        Assert.Equal({"a", "b"}, Links(main.ListView1))
     End Sub
 
     <Fact>

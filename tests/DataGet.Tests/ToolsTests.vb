@@ -4,6 +4,7 @@ Public Class ToolsTests
     Implements IDisposable
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        DataGet2.My.MyProject.Forms.RSSFeed = Nothing
         DropMain()
     End Sub
 
@@ -55,26 +56,45 @@ Public Class ToolsTests
         Assert.Equal({"http://data.hu/get/5/m.zip"}, File.ReadAllLines(dir & "DataGet.mte"))
     End Sub
 
+    ''' <summary>An RSS 2.0 feed with an item for each title; item n links to /n and is described as "dn".</summary>
+    Private Shared Function Feed(ParamArray titles As String()) As Byte()
+        Return Encoding.UTF8.GetBytes("<?xml version=""1.0""?><rss version=""2.0""><channel><title>PC</title><link>http://www.pirateclub.hu/</link><description>d</description>" &
+            String.Concat(titles.Select(Function(t, i) "<item><title>" & t & "</title><link>http://www.pirateclub.hu/" & (i + 1) & "</link><description>d" & (i + 1) & "</description></item>")) &
+            "</channel></rss>")
+    End Function
+
     <Fact>
     Public Sub RssReaderShowsTheFeedAndReportsAChangedFirstItem()
         NewWorkDir()
-        Dim feed = Function(first As String) Encoding.UTF8.GetBytes(
-            "<?xml version=""1.0""?><rss version=""2.0""><channel><title>PC</title><link>http://www.pirateclub.hu/</link><description>d</description>" &
-            "<item><title>" & first & "</title><link>http://www.pirateclub.hu/1</link><description>one</description></item>" &
-            "<item><title>Second</title><link>http://www.pirateclub.hu/2</link><description>two</description></item></channel></rss>")
-        Serve("www.pirateclub.hu/index.php_act=rssout_id=2", feed("First"))
+        Serve("www.pirateclub.hu/index.php_act=rssout_id=2", Feed("First", "Second"))
         Dim main = ShowMain()
         main.Button21.PerformActivate()
         Dim reader As DataGet2.RSSFeed = DataGet2.My.MyProject.Forms.RSSFeed
         WaitUntil(Function() reader.DataGridView1.Rows.Count >= 2)
-        Assert.Equal({"First", "http://www.pirateclub.hu/1", "one"}, {0, 1, 2}.Select(Function(c) CStr(reader.DataGridView1.Item(c, 0).Value)))
+        Assert.Equal({"First", "http://www.pirateclub.hu/1", "d1"}, {0, 1, 2}.Select(Function(c) CStr(reader.DataGridView1.Item(c, 0).Value)))
         Assert.Equal("Second", reader.DataGridView1.Item(0, 1).Value)
         reader.Button2_Click()
         Assert.False(reader.Visible)
-        Serve("www.pirateclub.hu/index.php_act=rssout_id=2", feed("Newest"))
+        Serve("www.pirateclub.hu/index.php_act=rssout_id=2", Feed("Newest", "Second"))
         reader.Timer1.Interval = 100
         WaitUntil(Function() main.NotifyIcon1.BalloonTipTitle = "DataGet - RSS tartalomváltozás")
         Assert.Equal("Newest" & vbNewLine & "http://www.pirateclub.hu/1", main.NotifyIcon1.BalloonTipText)
+    End Sub
+
+    <Fact>
+    Public Sub RssReaderShowsEachChosenFeed()
+        NewWorkDir()
+        Dim titles As String()() = {New String() {"A1", "A2", "A3"}, New String() {"B1", "B2"}, New String() {"C1", "C2"}}
+        For i As Integer = 0 To 2
+            Serve("www.pirateclub.hu/index.php_act=rssout_id=" & {2, 4, 5}(i), Feed(titles(i)))
+        Next
+        ShowMain().Button21.PerformActivate()
+        Dim reader As DataGet2.RSSFeed = DataGet2.My.MyProject.Forms.RSSFeed
+        For Each choice As Integer In {0, 1, 2, 0}
+            reader.ComboBox1.SelectedIndex = choice
+            WaitUntil(Function() reader.DataGridView1.DataSource IsNot Nothing AndAlso Not reader.BackgroundWorker1.IsBusy)
+            Assert.Equal(titles(choice), reader.DataGridView1.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(0).Value)))
+        Next
     End Sub
 
     <Fact>
