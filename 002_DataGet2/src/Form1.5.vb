@@ -544,6 +544,10 @@ Partial Public Class Form1
         ' assignment.
         Me.WindowState = PrevWindowsStat
         Me.ShowInTaskbar = True
+        ' Under Mono a change of ShowInTaskbar rebuilds the window with the lists stacked in another
+        ' order; the list in front is put back on top.
+        Choose(ListViewFront, ListView1, ListView2, ListView3).SendToBack()
+        Choose(ListViewFront, ListView1, ListView2, ListView3).BringToFront()
         Me.Activate()
         Me.Refresh()
     End Sub
