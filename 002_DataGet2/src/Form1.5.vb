@@ -50,6 +50,8 @@ Partial Public Class Form1
         End If
 
         FileokMentese()
+        ' The tray icon is disposed here: Mono does not dispose it with the form's components.
+        NotifyIcon1.Dispose()
         If RunUpdateAfterClose Then
             ' The updater path is built from the current working directory, not the executable's
             ' folder.
