@@ -13,7 +13,14 @@ Public Class Form1
         Dim kell As Boolean = True
         Dim v1, v3 As String
         Dim v11, v22 As String
+        Dim probak As Integer = 0
 
+        ' Without the new layout ("n|n|n") in the update page's title nothing is changed.
+        If InStr(title, "|") = 0 Then
+            MsgBox("Nem végezhető el a frissítés: Nem érhetők el a frissítési információk. Frissítés megszakítva.", MsgBoxStyle.Critical)
+            Me.Dispose()
+            Exit Sub
+        End If
         v11 = ""
         v1 = Microsoft.VisualBasic.Left(title, InStr(title, "|") - 1)
         v3 = Microsoft.VisualBasic.Right(title, Len(title) - InStrRev(title, "|"))
@@ -35,11 +42,22 @@ Public Class Form1
             While kell
 
                 Try
-                    My.Computer.FileSystem.DeleteFile(My.Computer.FileSystem.CurrentDirectory & "\DataGet2.exe")
+                    If My.Computer.FileSystem.FileExists(My.Computer.FileSystem.CurrentDirectory & "\DataGet2.exe") Then
+                        My.Computer.FileSystem.DeleteFile(My.Computer.FileSystem.CurrentDirectory & "\DataGet2.exe")
+                    End If
                     My.Computer.FileSystem.RenameFile(My.Computer.FileSystem.CurrentDirectory & "\DataGetUpdate.exe", "DataGet2.exe")
                     kell = False
                 Catch ex As Exception
+                    ' DataGet2 may still hold its file while it closes: tried again every 100 ms,
+                    ' for 10 s at most.
                     kell = True
+                    probak += 1
+                    If probak = 100 Then
+                        MsgBox("Nem végezhető el a frissítés: " & ex.Message & " Frissítés megszakítva.", MsgBoxStyle.Critical)
+                        Me.Dispose()
+                        Exit Sub
+                    End If
+                    Threading.Thread.Sleep(100)
                 End Try
             End While
 
@@ -53,6 +71,12 @@ Public Class Form1
 
         TempFile = System.IO.File.OpenText(System.IO.Directory.GetCurrentDirectory & "\DataGet.ini")
         title = TempFile.ReadLine
+        ' An ini whose first line has no "|" is in no known layout, and is left as it is.
+        If InStr(title, "|") = 0 Then
+            TempFile.Close()
+            Me.Dispose()
+            Exit Sub
+        End If
 
         v22 = ""
         v1 = Microsoft.VisualBasic.Left(title, InStr(title, "|") - 1)

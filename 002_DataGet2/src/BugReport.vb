@@ -6,7 +6,7 @@ Public Class BugReport
 
     ''' <summary>
     ''' Copies the description with the program and system versions to the clipboard, then opens
-    ''' the forum page as Idea does. Any failure is swallowed and the dialog stays open.
+    ''' the forum page as Idea does. Any failure is shown and the dialog stays open.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
@@ -15,6 +15,7 @@ Public Class BugReport
             MsgBox("Jelentés átmásolva vágólapra.", MsgBoxStyle.Information, "Hiba jelentése")
             Me.Dispose()
         Catch ex As Exception
+            MsgBox("A jelentés nem küldhető el. Hiba oka:" & vbNewLine & ex.Message, MsgBoxStyle.Critical, "Hiba jelentése")
         End Try
     End Sub
 

@@ -41,14 +41,16 @@ Public Class Decrypter
         If Clipboard.ContainsText = True Then
             clipped = Clipboard.GetText(TextDataFormat.Text)
             ' Lines are split on CR only. With CRLF text the LF stays at the start of the next
-            ' line, and the else branch drops that first character.
+            ' line, and the else branch drops that first character. An empty line, or the lone LF
+            ' of one, is skipped.
             For counter = 0 To (Len(clipped) - 1)
 
                 If clipped(counter) <> (Chr(13)) Then
                     add = add & (clipped(counter))
                 Else
 
-                    If add(0) = "h" Then
+                    If add.Trim() = "" Then
+                    ElseIf add(0) = "h" Then
                         If InStr(add, "http://data.hu/get/") = 1 Then
                             If Strings.Right(add, 5) = ".html" Then
                                 add = Strings.Left(add, (InStr(add, ".html") - 1))
@@ -78,7 +80,8 @@ Public Class Decrypter
             Next
 
             ' The last line has no trailing CR, so it is handled here after the loop.
-            If add(0) = "h" Then
+            If add.Trim() = "" Then
+            ElseIf add(0) = "h" Then
                 If InStr(add, "http://data.hu/get/") = 1 Then
                     If Strings.Right(add, 5) = ".html" Then
                         add = Strings.Left(add, (InStr(add, ".html") - 1))
@@ -102,7 +105,7 @@ Public Class Decrypter
                 End If
             End If
 
-            Button2.Enabled = True
+            Button2.Enabled = Not BackgroundWorker1.IsBusy
 
         End If
         If bool = True Then
@@ -113,10 +116,12 @@ Public Class Decrypter
 
     ''' <summary>
     ''' Takes no arguments so RunWorkerCompleted can call it. Each run resolves one link, and the
-    ''' chain ends when ListBox1 is empty, which is when copying is enabled.
+    ''' chain ends when ListBox1 is empty, which is when copying is enabled. The button stays off
+    ''' while the chain runs.
     ''' </summary>
     Private Sub Button2_Click() Handles Button2.Click
         If ListBox1.Items.Count > 0 Then
+            Button2.Enabled = False
             BackgroundWorker1.RunWorkerAsync()
             Label2.Text = "Dekriptálás, türelem!"
         Else

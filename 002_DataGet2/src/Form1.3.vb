@@ -491,12 +491,12 @@ Partial Public Class Form1
         Allapot()
         ListViewUpdate()
 
-        ' Maintenance is due every 90 days. For example, a last run on day 40 and today at day 128
-        ' give 90 - 88 = 2, which is under 5 and triggers the notice.
+        ' Maintenance is due every 90 days. For example, a last run 88 days ago gives 90 - 88 = 2,
+        ' which is under 5 and triggers the notice.
         If LastMaintanceDate.Year = 1990 Then
             NextMaintance = (90)
         Else
-            NextMaintance = 90 - (My.Computer.Clock.GmtTime.DayOfYear - LastMaintanceDate.DayOfYear)
+            NextMaintance = 90 - (My.Computer.Clock.GmtTime.Date - LastMaintanceDate.Date).Days
 
             ' Both branches require NoticeNearByMaintance. With it off, automatic maintenance does
             ' not start here even when AutoMaintance is on.

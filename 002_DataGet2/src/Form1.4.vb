@@ -184,7 +184,7 @@ Partial Public Class Form1
     ''' partial file is the target name plus ".dg!".
     ''' </summary>
     Private Sub DownloadThread(ByVal mitt As String)
-        Dim lenghtofdownload As Integer
+        Dim lenghtofdownload As Long
         Dim request As System.Net.HttpWebRequest
         Dim response As System.Net.HttpWebResponse
         Dim downloadway As String = ""
@@ -193,7 +193,8 @@ Partial Public Class Form1
         Dim isresume As Boolean = False
         Dim kello As Stopwatch
         Dim currentstreamreadpercent As Integer
-        Dim osszessult As Integer = 0
+        Dim osszessult As Long = 0
+        Dim probak As Integer = 0
         Dim ChTextsSafe As ChangeTextsSafe
         Dim error1 As Exception
         Dim SafeDL As DownloadCompleteSafe
@@ -216,7 +217,7 @@ Partial Public Class Form1
         ' An existing .dg! file means resume, and its length is the byte offset sent with
         ' AddRange.
         If My.Computer.FileSystem.FileExists(downloadway + mit + ".dg!") Then
-            lenghtofdownload = Convert.ToInt32(My.Computer.FileSystem.GetFileInfo(downloadway + mit + ".dg!").Length)
+            lenghtofdownload = My.Computer.FileSystem.GetFileInfo(downloadway + mit + ".dg!").Length
             isresume = True
         End If
 NEWDL:
@@ -232,8 +233,15 @@ NEWDL:
             response = CType(request.GetResponse, HttpWebResponse)
         Catch error1
             ' Any exception while creating or sending the request jumps back to NEWDL and repeats
-            ' the same request.
-            GoTo NEWDL
+            ' the same request a second later. After five failures the link counts as dead.
+            probak += 1
+            If probak < 5 Then
+                Thread.Sleep(1000)
+                GoTo NEWDL
+            End If
+            ev = New Deadlinks(AddressOf HalottLink)
+            Me.Invoke(ev, mit, True, CurrentThread.Name)
+            Exit Sub
         End Try
         If isresume = False Then
             realfilesize = response.ContentLength
@@ -245,13 +253,14 @@ NEWDL:
         ' Only with CheckFreeSpaceBeforeDL on is the drive taken from the first character of the
         ' folder, which must then start with a drive letter. The total size is compared.
         If CheckFreeSpaceBeforeDL AndAlso realfilesize > My.Computer.FileSystem.GetDriveInfo(Strings.Left(downloadway, 1)).AvailableFreeSpace Then
+            response.Close()
             ev = New Deadlinks(AddressOf HalottLink)
             Me.Invoke(ev, mit, False, CurrentThread.Name)
             MsgBox("Nincs elég szabad hely a letöltéshez a " + Strings.Left(downloadway, 1) + ": meghajtón!")
             Exit Sub
         End If
         ChTextsSafe = New ChangeTextsSafe(AddressOf ChangeTexts)
-        Me.Invoke(ChTextsSafe, "0%", CurrentThread.Name, Convert.ToInt32(realfilesize), 0)
+        Me.Invoke(ChTextsSafe, "0%", CurrentThread.Name, realfilesize, 0)
         Dim output As FileStream
         If isresume = False Then
             output = New FileStream(downloadway + mit + ".dg!", FileMode.Create)
@@ -279,7 +288,7 @@ NEWDL:
                 currentstreamreadpercent = Math.Round(osszessult / (realfilesize / 100))
                 ' The UI is updated before the zero-length check, so the final read still shows
                 ' the finished count.
-                Me.Invoke(ChTextsSafe, Convert.ToString(currentstreamreadpercent) + "%", CurrentThread.Name, Convert.ToInt32(realfilesize), osszessult)
+                Me.Invoke(ChTextsSafe, Convert.ToString(currentstreamreadpercent) + "%", CurrentThread.Name, realfilesize, osszessult)
                 If bytesRead = 0 Then
                     Exit Do
                 End If
@@ -291,10 +300,10 @@ NEWDL:
                 End If
                 kello.Stop()
                 kellobuff += 1
-                ' The speed is recalculated every 12 reads. A value of -1 means no measurement
-                ' yet.
-                If kellobuff >= 12 Then
-                    currentspeed(Convert.ToInt32(CurrentThread.Name)) = ((4096 * 5) / (kello.ElapsedMilliseconds / 1000))
+                ' The speed is recalculated every 12 reads, once some time has passed. A value of
+                ' -1 means no measurement yet.
+                If kellobuff >= 12 AndAlso kello.ElapsedMilliseconds > 0 Then
+                    currentspeed(Convert.ToInt32(CurrentThread.Name)) = ((4096 * 12) / (kello.ElapsedMilliseconds / 1000))
                     kello.Reset()
                     kellobuff = 0
                 End If
@@ -302,6 +311,9 @@ NEWDL:
         Catch error2 As Threading.ThreadAbortException
             response.GetResponseStream.Close()
             output.Close()
+        Catch error3 As Exception When TypeOf error3 Is IOException OrElse TypeOf error3 Is WebException
+            ' The connection broke or timed out. What was read is kept, and DownloadFileCompleted
+            ' compares its size.
         End Try
         response.GetResponseStream.Close()
         output.Close()
@@ -372,7 +384,7 @@ NEWDL:
     ''' Sizes are truncated, and MB is shown only from 1 MB up. For example, 1,572,864 bytes shows
     ''' "1 MB" and 524,288 shows "512 KB".
     ''' </summary>
-    Private Sub ChangeTexts(ByVal percent As String, ByVal ThreadName As String, ByVal Size As Integer, ByVal CurrentMB As Integer)
+    Private Sub ChangeTexts(ByVal percent As String, ByVal ThreadName As String, ByVal Size As Long, ByVal CurrentMB As Long)
         Dim i As Integer
         Dim s As Integer
         For i = 0 To ListView1.Items.Count - 1
@@ -429,15 +441,15 @@ NEWDL:
             ListView2.Items.Insert(0, ListView1.Items(s).Text, 4)
             ListView2.Items(0).SubItems.Add(ListView1.Items(s).SubItems(3).Text)
             ListView2.Items(0).SubItems.Add("Sikeresen letöltve")
-            ' Adds a counter before the last dot until the name is free, for example "a.zip"
-            ' becomes "a(1).zip", then "a(2).zip".
+            ' Adds a counter before the last dot, or at the end of a name without one, until the
+            ' name is free, for example "a.zip" becomes "a(1).zip", then "a(2).zip".
             If DonTOverwriteExistingFiles Then
                 Dim ss As Integer = 1
                 Dim testmit As String = mit
-                Dim leftamit As String = Strings.Left(mit, InStrRev(mit, ".") - 1)
-                Dim rightamit As String = Strings.Right(mit, Len(mit) - InStrRev(mit, "."))
+                Dim leftamit As String = Path.GetFileNameWithoutExtension(mit)
+                Dim rightamit As String = Path.GetExtension(mit)
                 While My.Computer.FileSystem.FileExists(ActualTarget + mit)
-                    mit = leftamit + "(" + Convert.ToString(ss) + ")." + rightamit
+                    mit = leftamit + "(" + Convert.ToString(ss) + ")" + rightamit
                     ss += 1
                 End While
                 My.Computer.FileSystem.RenameFile(ActualTarget + testmit + ".dg!", mit)

@@ -53,9 +53,8 @@ Partial Public Class Form1
         ' The tray icon is disposed here: Mono does not dispose it with the form's components.
         NotifyIcon1.Dispose()
         If RunUpdateAfterClose Then
-            ' The updater path is built from the current working directory, not the executable's
-            ' folder.
-            Shell(My.Computer.FileSystem.CurrentDirectory & "\Updater.exe", AppWinStyle.NormalFocus)
+            ' The updater is taken from the program's folder and works in the current directory.
+            Shell(System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Updater.exe"), AppWinStyle.NormalFocus)
         End If
     End Sub
 
@@ -106,7 +105,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub TreeView1_DragEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TreeView1.DragEnter
-        e.Effect = DragDropEffects.Move
+        ' Only the rows that ItemDrag hands over from the list in front are taken.
+        e.Effect = If(e.Data.GetDataPresent(DataFormats.StringFormat) AndAlso e.Data.GetData(DataFormats.StringFormat) = GetItemText(Choose(ListViewFront, ListView1, ListView2, ListView3)), DragDropEffects.Move, DragDropEffects.None)
     End Sub
     Private Sub TreeView1_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TreeView1.DragDrop
         Dim tv As TreeView = sender

@@ -104,14 +104,9 @@ Partial Public Class Form1
 
 #Region "ListButtons"
     Public Sub Button1_Activate() Handles Button1.Activate
-        Dim a, b As Integer
-        a = ListView1.Items(ListView1.SelectedIndices(0)).Index
-        ' The selection is treated as one contiguous range, from the first selected index over
-        ' SelectedIndices.Count rows. Example: first selected 4 with 3 selected rows gives rows 4
-        ' to 6.
-        b = ListView1.Items(ListView1.SelectedIndices.Count - 1 + a).Index
         If Not ListView1.SelectedItems.Count = 0 Then
-            For c = a To b
+            ' Each selected row is taken in order, so rows between selected ones stay as they are.
+            For Each c As Integer In ListView1.SelectedIndices
                 ' The limit is checked for each row, so rows past the free slots are marked
                 ' "Várakozás" with image key 1 instead of starting.
                 If CurrSimDownloads < SimDownloads Then
@@ -127,11 +122,8 @@ Partial Public Class Form1
         Allapot()
     End Sub
     Private Sub Button2_Activate() Handles Button2.Activate
-        Dim a, b As Integer
         If Not ListView1.SelectedItems.Count = 0 Then
-            a = ListView1.Items(ListView1.SelectedIndices(0)).Index
-            b = ListView1.Items(ListView1.SelectedIndices.Count - 1 + a).Index
-            For c = a To b
+            For Each c As Integer In ListView1.SelectedIndices
                 If Not ListView1.Items(c).SubItems(6).Text = " " Then
                     ' Column 6 must hold a single space or an integer. Slot n is tied to trdn,
                     ' DownloadThreads(n) and currentspeed(n), so all three are reset together and
@@ -333,6 +325,11 @@ Partial Public Class Form1
             Else 'Link hozzáadása datgváges modban
                 Do While FileReader.Peek <> -1
                     d = FileReader.ReadLine()
+                    ' A line without the five "|" of a saved row is reported like a bad link.
+                    If Split(d, "|").Length < 6 Then
+                        rOpen = True
+                        Continue Do
+                    End If
                     Dim b, er, subdir, targetdir As String
                     b = ""
                     er = ""
@@ -442,11 +439,11 @@ Partial Public Class Form1
         s = 0
         IndexMatrix = ListView1.SelectedIndices()
         For a = 0 To ListView1.Items.Count - 1
-            If IndexMatrix.Contains(a) = True And Not a = 0 Then
+            If IndexMatrix.Contains(a) = True Then
                 deadList = ListView1.Items(a)
                 ListView1.Items.RemoveAt(a)
                 ' s counts rows already moved, so the selected rows keep their relative order at
-                ' the top. Example: selected rows 2 and 5 end at 0 and 1.
+                ' the top. Example: selected rows 0, 2 and 5 end at 0, 1 and 2.
                 ListView1.Items.Insert(0 + s, deadList)
                 ListView1.Items(0).EnsureVisible()
                 s += 1
@@ -460,12 +457,12 @@ Partial Public Class Form1
         s = 0
         IndexMatrix = ListView1.SelectedIndices()
         For a = ListView1.Items.Count - 1 To 0 Step -1
-            If IndexMatrix.Contains(a) = True And Not a = ListView1.Items.Count - 1 Then
+            If IndexMatrix.Contains(a) = True Then
                 deadList = ListView1.Items(a)
                 ListView1.Items.RemoveAt(a)
                 ' After RemoveAt, Count - s places the first moved row last and each later one
-                ' just above the rows already moved. Example: in 10 rows with 3 and 6 selected,
-                ' row 6 goes to 9 and row 3 to 8.
+                ' just above the rows already moved. Example: in 10 rows with 3, 6 and 9 selected,
+                ' row 9 stays at 9, row 6 goes to 8 and row 3 to 7.
                 ListView1.Items.Insert(ListView1.Items.Count - s, deadList)
                 ListView1.Items(ListView1.Items.Count - 1).EnsureVisible()
                 s += 1
@@ -551,7 +548,7 @@ Partial Public Class Form1
     End Sub
     Private Sub ListView1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView1.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            ContextMenuStrip1.Show(Me, New Point(e.X, e.Y))
+            ContextMenuStrip1.Show(ListView1, New Point(e.X, e.Y))
         End If
     End Sub
     Private Sub NotifyIcon1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NotifyIcon1.MouseClick

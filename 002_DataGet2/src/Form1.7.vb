@@ -5,7 +5,7 @@ Imports IWshRuntimeLibrary
 
 Partial Class Form1
     Inherits Divelements.SandRibbon.RibbonForm
-    Delegate Sub ChangeTextsSafe(ByVal percent As String, ByVal ThreadName As String, ByVal Size As Integer, ByVal CurrentMB As Integer)
+    Delegate Sub ChangeTextsSafe(ByVal percent As String, ByVal ThreadName As String, ByVal Size As Long, ByVal CurrentMB As Long)
     Delegate Sub DownloadCompleteSafe(ByVal mit As String, ByVal ThreadName As String, ByVal ActualTarget As String, ByVal fileTotalSize As Long)
     Delegate Sub Deadlinks(ByVal mit As String, ByVal Miert As Boolean, ByVal ThreadName As String)
 
@@ -120,9 +120,8 @@ Partial Class Form1
     End Sub
 
     Private Sub ListView1_DragEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles ListView1.DragEnter
-        ' Every drag is accepted as Move whatever its data format. The drop handler reads only the
-        ' string format.
-        e.Effect = DragDropEffects.Move
+        ' Only text is accepted, the one format the drop handler reads.
+        e.Effect = If(e.Data.GetDataPresent(DataFormats.StringFormat), DragDropEffects.Move, DragDropEffects.None)
     End Sub
 
     Private Sub ListView1_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles ListView1.DragDrop

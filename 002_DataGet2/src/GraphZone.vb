@@ -67,7 +67,7 @@ Public Class GraphZone
 
             ' Retrieve the bounds within which the window 
             ' can be positioned (e.g., the desktop).
-            Dim workingArea As Rectangle = Screen.GetWorkingArea(clientForm.ClientSize)
+            Dim workingArea As Rectangle = Screen.GetWorkingArea(clientForm)
 
             ' If one of the form's left corners gets 
             ' close to the left side of the working area, 
@@ -321,7 +321,8 @@ Public Class GraphZone
     End Sub
 
     Private Sub GraphZone_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragEnter
-        e.Effect = DragDropEffects.Move
+        ' Only text is accepted, the one format the drop handler reads.
+        e.Effect = If(e.Data.GetDataPresent(DataFormats.StringFormat), DragDropEffects.Move, DragDropEffects.None)
     End Sub
 
     Private Sub GraphZone_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragDrop

@@ -6,7 +6,7 @@ Public Class Idea
 
     ''' <summary>
     ''' Copies the text to the clipboard, then opens the chosen page in the default browser. Any
-    ''' failure is swallowed and the dialog stays open.
+    ''' failure is shown and the dialog stays open.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
@@ -19,6 +19,7 @@ Public Class Idea
             MsgBox("Jelentés átmásolva vágólapra.", MsgBoxStyle.Information, "Hiba jelentése")
             Me.Dispose()
         Catch ex As Exception
+            MsgBox("A jelentés nem küldhető el. Hiba oka:" & vbNewLine & ex.Message, MsgBoxStyle.Critical, "Hiba jelentése")
         End Try
     End Sub
 

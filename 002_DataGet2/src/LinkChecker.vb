@@ -7,14 +7,16 @@ Public Class LinkChecker
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 
+        ' A click while an earlier check is still running starts nothing.
+        If BackgroundWorker1.IsBusy Then Exit Sub
         ' DoWork checks a link only when it reaches a CR, so a last line without a line break
         ' would never be checked; appending CRLF closes it.
-        If Len(TextBox1.Text) > 0 AndAlso TextBox1.Text(Len(TextBox1.Text) - 1) <> vbCr Then
+        If Len(TextBox1.Text) > 0 AndAlso TextBox1.Text(Len(TextBox1.Text) - 1) <> vbCr AndAlso Strings.Right(TextBox1.Text, 2) <> vbCrLf Then
             TextBox1.Text += vbCrLf
         End If
         Label1.Text = "Linkek ellenőrzése..."
-        ' RunWorkerAsync throws if the worker is still busy with an earlier check.
-        BackgroundWorker1.RunWorkerAsync()
+        ' The worker gets the text itself, as it must not read the text box.
+        BackgroundWorker1.RunWorkerAsync(TextBox1.Text)
 
     End Sub
 
@@ -75,17 +77,20 @@ Public Class LinkChecker
     Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         Dim j As Integer
         Dim Inv As ChangeTextsSafe
+        Dim links As String = e.Argument
         temp = ""
-        If TextBox1.Text = Nothing Then
+        If links = Nothing Then
         Else
             ' Lines are split on CR; the LF of each CRLF lands at the start of the next line and
             ' is stripped there.
-            For j = 0 To Len(TextBox1.Text) - 1
-
-                If TextBox1.Text(j) <> vbCr Then
-                    temp += TextBox1.Text(j)
+            For j = 0 To Len(links) - 1
+                ' The cancel button stops the check before the next line.
+                If BackgroundWorker1.CancellationPending Then Exit For
+                If links(j) <> vbCr Then
+                    temp += links(j)
                 Else
-                    ' Only collected text longer than four characters is checked.
+                    ' Only collected text longer than four characters is checked; shorter text is
+                    ' dropped.
                     If Len(temp) > 4 Then
                         If temp(0) = vbLf Then temp = Strings.Right(temp, Len(temp) - 1)
                         module2.Main(temp)
@@ -93,8 +98,8 @@ Public Class LinkChecker
                         ' Invoke waits for the UI thread, so isAlive is read before the next Main
                         ' call overwrites it.
                         Me.Invoke(Inv, temp)
-                        temp = ""
                     End If
+                    temp = ""
                 End If
             Next
         End If
@@ -102,6 +107,8 @@ Public Class LinkChecker
     End Sub
 
     Private Sub ListBoxInsert(ByVal mit As String)
+        ' A result that comes after the cancel button is dropped.
+        If BackgroundWorker1.CancellationPending Then Exit Sub
         ' isAlive is -1 when the marker was not found.
         If module2.isAlive <> -1 Then
             ListBox1.Items.Add(New TestClass(False, mit))

@@ -39,12 +39,13 @@ Module LinkExtractor
         Dim index2 As Integer = page.IndexOf(execendstring)
 
 
-        If index <> -1 AndAlso index2 <> -1 Then
+        If index <> -1 AndAlso index2 > index Then
             For i = index + 5 To index2 - 1
                 body &= page(i)
             Next
         Else
-            ' "|" marks that a marker was not found, which also covers an empty page.
+            ' "|" marks that a marker was not found, or not in order, which also covers an empty
+            ' page.
             body = "|"
         End If
         Return body

@@ -57,7 +57,7 @@ Public Class Maintance
             Label9.Text = "Karbantartás..."
             ProgressBar1.Maximum = 100
             ' The step is rounded, so the bar rarely ends at exactly 100. 3 links give 33 each (99
-            ' in total), and 6 links give 17 each (102 in total).
+            ' in total), and 6 links give 17 each, which ProgressBarChange stops at 100.
             Pstep = CInt(100 / ListBox1.Items.Count)
             BackgroundWorker1.RunWorkerAsync()
         End If
@@ -84,7 +84,7 @@ Public Class Maintance
         Next
     End Sub
     Private Sub ProgressBarChange()
-        ProgressBar1.Value += Pstep
+        ProgressBar1.Value = Math.Min(ProgressBar1.Value + Pstep, ProgressBar1.Maximum)
     End Sub
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim i, j As Integer
@@ -95,12 +95,14 @@ Public Class Maintance
         If Clipboard.ContainsText = True Then
             clipboardtext = Clipboard.GetText(TextDataFormat.Text)
             ' The text is split on CR only. Every line after a CRLF therefore starts with the LF,
-            ' and the branch below drops that first character.
+            ' and the branch below drops that first character. An empty line, or the lone LF of
+            ' one, is skipped.
             For j = 0 To Len(clipboardtext) - 1
                 If clipboardtext(j) <> Chr(13) Then
                     buffer2 = buffer2 + clipboardtext(j)
                 Else
-                    If CStr(buffer2(0)) = "h" Then
+                    If buffer2.Trim() = "" Then
+                    ElseIf CStr(buffer2(0)) = "h" Then
                         If InStr(buffer2, "http://data.hu/get/") = 1 Then
                             If Strings.Right(buffer2, 5) = ".html" Then
                                 buffer2 = Strings.Left(buffer2, InStr(buffer2, ".html") - 1)
@@ -127,7 +129,8 @@ Public Class Maintance
                 End If
             Next
             ' The last line has no closing CR, so it is checked here after the loop.
-            If CStr(buffer2(0)) = "h" Then
+            If buffer2.Trim() = "" Then
+            ElseIf CStr(buffer2(0)) = "h" Then
                 If InStr(buffer2, "http://data.hu/get/") = 1 Then
                     If Strings.Right(buffer2, 5) = ".html" Then
                         buffer2 = Strings.Left(buffer2, InStr(buffer2, ".html") - 1)

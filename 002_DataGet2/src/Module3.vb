@@ -47,11 +47,13 @@ Module module3
 
         result = page.IndexOf(link1)
         i = page.IndexOf(funct)
-        ' Copies from link1 up to, not including, funct. If funct is missing or comes first, the
-        ' result is empty.
-        For v = result To i - 1
-            pageContent = pageContent + page(v)
-        Next v
+        ' Copies from link1 up to, not including, funct. If a marker is missing or funct comes
+        ' first, the result is empty.
+        If result <> -1 Then
+            For v = result To i - 1
+                pageContent = pageContent + page(v)
+            Next v
+        End If
 
         ExtractBody = pageContent
 

@@ -38,10 +38,12 @@ Module module4
         Dim start As Integer = page.IndexOf(extract)
         Dim [end] As Integer = page.IndexOf(extract2)
 
-        ' If neither marker is found, both indexes are -1 and the result is empty.
-        For counter = start To [end] - 1
-            downloadlink = downloadlink & page(counter)
-        Next
+        ' If a marker is missing, or the end marker comes first, the result is empty.
+        If start <> -1 Then
+            For counter = start To [end] - 1
+                downloadlink = downloadlink & page(counter)
+            Next
+        End If
 
         Return downloadlink
 

@@ -50,14 +50,14 @@ Public Class RSSFeed
                 mit = "http://www.pirateclub.hu/index.php?act=rssout&id=10"
         End Select
 
-        ' ReadXml adds to what the DataSet already holds, so its rows are cleared before each
-        ' fetch. The grid is unbound first, since the worker refills the tables off the UI thread;
-        ' RunWorkerCompleted binds it again.
-        DataGridView1.DataSource = Nothing
-        rssData.Clear()
-
-        ' Only one fetch runs at a time. A change made while a fetch is running starts no new one.
+        ' Only one fetch runs at a time. A change made while a fetch is running starts no new one
+        ' and leaves its DataSet alone.
         If Not BackgroundWorker1.IsBusy() Then
+            ' ReadXml adds to what the DataSet already holds, so its rows are cleared before each
+            ' fetch. The grid is unbound first, since the worker refills the tables off the UI
+            ' thread; RunWorkerCompleted binds it again.
+            DataGridView1.DataSource = Nothing
+            rssData.Clear()
             BackgroundWorker1.RunWorkerAsync()
         End If
 
@@ -68,8 +68,8 @@ Public Class RSSFeed
 
 
     ''' <summary>
-    ''' Runs off the UI thread. Any network or parse error is swallowed, so the completion handler
-    ''' still runs on whatever rssData holds.
+    ''' Runs off the UI thread. Any network or parse error is swallowed, and the completion handler
+    ''' then finds no entries to show.
     ''' </summary>
     Private Sub BackgroundWorker1_DoWork() Handles BackgroundWorker1.DoWork
 
@@ -102,7 +102,8 @@ Public Class RSSFeed
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
-
+        ' A failed fetch leaves no entry table, or an empty one: the grid stays unbound.
+        If rssData.Tables.Count < 3 OrElse rssData.Tables(2).Rows.Count = 0 Then Exit Sub
 
         ' The table order comes from the schema ReadXml infers from the feed. Table 2 is the one
         ' whose rows are shown as entries.
@@ -135,10 +136,9 @@ Public Class RSSFeed
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
-        DataGridView1.DataSource = Nothing
-        rssData.Clear()
-
         If Not BackgroundWorker1.IsBusy() Then
+            DataGridView1.DataSource = Nothing
+            rssData.Clear()
             BackgroundWorker1.RunWorkerAsync()
         End If
 

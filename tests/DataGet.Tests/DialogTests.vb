@@ -78,6 +78,29 @@ Public Class DialogTests
     End Sub
 
     <Fact>
+    Public Sub BrowsingForTheVirusCheckerOffersPrograms()
+        Dim dir As String = NewWorkDir()
+        File.WriteAllText(dir & "ok.wav", "")
+        File.WriteAllText(dir & "scan.exe", "")
+        ShowMain().Button15.PerformActivate()
+        Dim settings As DataGet2.Settings = DataGet2.My.MyProject.Forms.Settings
+        Dim click = Sub(button As Windows.Forms.Button)
+                        Dim page As Control = button
+                        While TypeOf page IsNot TabPage
+                            page = page.Parent
+                        End While
+                        CType(page.Parent, TabControl).SelectedTab = CType(page, TabPage)
+                        button.PerformClick()
+                    End Sub
+        AnswerFileDialog(settings.OpenFileDialog1, dir & "ok.wav")
+        click(settings.Button5)
+        settings.CheckBox29.Checked = True
+        Dim filter = AnswerFileDialog(settings.OpenFileDialog1, dir & "scan.exe")
+        click(settings.Button12)
+        Assert.Equal({"Alkalmazások|*.exe", dir & "scan.exe"}, {filter(), settings.TextBox3.Text})
+    End Sub
+
+    <Fact>
     Public Sub WatchedClipboardLinkOpensAddLinks()
         NewWorkDir()
         SetIni(53, "True")

@@ -14,6 +14,7 @@ Public Module Harness
     Private hostPort As Integer
     Private ReadOnly hosts As New List(Of Process)
     Private ReadOnly unanswered As New List(Of String)
+    Private ReadOnly thrown As New List(Of Exception)
     Private watchdog As Windows.Forms.Timer
 
     ''' <summary>Starts the web host once on a free port, serving Site, and makes it the proxy.</summary>
@@ -105,13 +106,19 @@ Public Module Harness
         Return main
     End Function
 
-    ''' <summary>Drops the default Form1 without closing it, so nothing is saved; fails on a dialog left unanswered.</summary>
+    ''' <summary>
+    ''' Drops the default Form1 without closing it, so nothing is saved; fails on a dialog left
+    ''' unanswered, or on an exception that a posted callback threw.
+    ''' </summary>
     Public Sub DropMain()
         DataGet2.My.MyProject.Forms.Form1 = Nothing
         Pump()
         Dim titles As String() = unanswered.ToArray()
         unanswered.Clear()
+        Dim errors As Exception() = thrown.ToArray()
+        thrown.Clear()
         Assert.Empty(titles)
+        Assert.Empty(errors)
     End Sub
 
     Public Sub Pump(Optional ByVal rounds As Integer = 5)
@@ -151,16 +158,19 @@ Public Module Harness
     End Function
 
     ''' <summary>
-    ''' Answers the file dialog with the file name, as a person would. It opens in the file's
-    ''' folder, since the last folder Mono keeps for its dialogs may be gone.
+    ''' Answers the file dialog with the file name, as a person would, and returns the filter the
+    ''' dialog showed. It opens in the file's folder, since the last folder Mono keeps for its
+    ''' dialogs may be gone. Mono titles an open dialog without a title "Open".
     ''' </summary>
-    Public Sub AnswerFileDialog(ByVal fileDialog As FileDialog, ByVal fileName As String)
+    Public Function AnswerFileDialog(ByVal fileDialog As FileDialog, ByVal fileName As String) As Func(Of String)
         fileDialog.InitialDirectory = Path.GetDirectoryName(fileName)
+        Dim shown As String = Nothing
         Dim timer As New Windows.Forms.Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
-                                   Dim dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Text = fileDialog.Title)
+                                   Dim dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Text = If(fileDialog.Title = "", "Open", fileDialog.Title))
                                    If dialog Is Nothing Then Return
                                    timer.Stop()
+                                   shown = fileDialog.Filter
                                    Dim all As New List(Of Control)
                                    Dim walk As Action(Of Control) = Sub(c)
                                                                         all.Add(c)
@@ -173,12 +183,21 @@ Public Module Harness
                                    all.OfType(Of Button).First(Function(b) b.Text.Contains("Open") OrElse b.Text.Contains("Save")).PerformClick()
                                End Sub
         timer.Start()
-    End Sub
+        Return Function() shown
+    End Function
+
+    ''' <summary>Drags data over the control as another program would; returns the effect it takes.</summary>
+    Public Function DragEnter(ByVal target As Control, ByVal data As IDataObject) As DragDropEffects
+        Dim drag As New DragEventArgs(data, 0, 0, 0, DragDropEffects.All, DragDropEffects.None)
+        GetType(Control).GetMethod("OnDragEnter", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {drag})
+        Return drag.Effect
+    End Function
 
     ''' <summary>
     ''' Posts to the thread that made it, as WindowsFormsSynchronizationContext does under .NET. Under
     ''' Mono that one posts to the first thread that made one, and xunit may run a test on another;
-    ''' so it is not installed by each new control.
+    ''' so it is not installed by each new control. What a callback throws, which .NET raises in
+    ''' the message loop and Mono drops, is kept for DropMain.
     ''' </summary>
     Private Class ThreadContext
         Inherits SynchronizationContext
@@ -189,7 +208,13 @@ Public Module Harness
         End Sub
 
         Public Overrides Sub Post(ByVal d As SendOrPostCallback, ByVal state As Object)
-            target.BeginInvoke(d, state)
+            target.BeginInvoke(Sub()
+                                   Try
+                                       d(state)
+                                   Catch ex As Exception
+                                       thrown.Add(ex)
+                                   End Try
+                               End Sub)
         End Sub
 
         Public Overrides Function CreateCopy() As SynchronizationContext

@@ -1,3 +1,7 @@
+Imports System.Net
+Imports System.Text
+Imports System.Threading
+
 Public Class MainWindowTests
     Implements IDisposable
 
@@ -63,6 +67,55 @@ Public Class MainWindowTests
         WaitUntil(Function() main.ListView1.Items.Count = 0)
         Assert.Equal({"http://data.hu/get/9/missing.zip|0 KB|Halott/Nem létező Link"}, Rows(main.ListView2))
         Assert.Equal(0, main.CurrSimDownloads)
+        Serve("r.zip", RandomBytes(1000))
+        Dim closed As New Sockets.TcpListener(IPAddress.Loopback, 0)
+        closed.Start()
+        closed.Stop()
+        main.ProxyServerIP = "127.0.0.1"
+        main.ProxyServerPort = CStr(CType(closed.LocalEndpoint, IPEndPoint).Port)
+        main.ProxyEnabled = True
+        AddRow(main, "http://data.hu/get/5/r.zip")
+        StartAll(main)
+        WaitUntil(Function() main.ListView1.Items.Count = 0)
+        Assert.Equal("http://data.hu/get/5/r.zip|0 KB|Halott/Nem létező Link", Rows(main.ListView2)(0))
+        Assert.Equal(0, main.CurrSimDownloads)
+    End Sub
+
+    <Fact>
+    Public Sub BrokenConnectionIsResumedFromWhatArrived()
+        Dim dir As String = NewWorkDir()
+        Serve("cut.bin", RandomBytes(1000))
+        Dim bytes As Byte() = RandomBytes(60000)
+        Dim proxy As New Sockets.TcpListener(IPAddress.Loopback, 0)
+        proxy.Start()
+        Dim server As New Thread(Sub()
+                                     For Each cut As Boolean In {True, False}
+                                         Using client As Sockets.TcpClient = proxy.AcceptTcpClient()
+                                             Dim reader As New StreamReader(client.GetStream(), Encoding.ASCII)
+                                             Dim from As Integer = 0
+                                             Dim line As String = reader.ReadLine()
+                                             While line <> ""
+                                                 If line.StartsWith("Range: bytes=") Then from = CInt(line.Substring(13).TrimEnd("-"c))
+                                                 line = reader.ReadLine()
+                                             End While
+                                             Dim head As Byte() = Encoding.ASCII.GetBytes(If(from = 0, "HTTP/1.1 200 OK", "HTTP/1.1 206 Partial Content") & vbCrLf & "Content-Length: " & (bytes.Length - from) & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
+                                             client.GetStream().Write(head, 0, head.Length)
+                                             client.GetStream().Write(bytes, from, If(cut, 20000, bytes.Length - from))
+                                             If cut Then client.LingerState = New Sockets.LingerOption(True, 0)
+                                         End Using
+                                     Next
+                                 End Sub) With {.IsBackground = True}
+        server.Start()
+        SetIni(12, "127.0.0.1")
+        SetIni(13, CStr(CType(proxy.LocalEndpoint, IPEndPoint).Port))
+        SetIni(77, "True")
+        SetIni(56, "True")
+        Dim main = ShowMain()
+        AddRow(main, "http://data.hu/get/5/cut.bin")
+        StartAll(main)
+        WaitUntil(Function() main.ListView1.Items.Count = 0)
+        proxy.Stop()
+        Assert.Equal(bytes, File.ReadAllBytes(dir & "Downloads/cut.bin"))
     End Sub
 
     <Fact>
@@ -93,28 +146,32 @@ Public Class MainWindowTests
         SetIni(57, "True")
         Directory.CreateDirectory(dir & "Downloads")
         File.WriteAllText(dir & "Downloads/n.zip", "old")
+        Serve("nodot", RandomBytes(2000))
+        File.WriteAllText(dir & "Downloads/nodot", "old")
         Dim main = ShowMain()
         AddRow(main, "http://data.hu/get/4/n.zip", "my note")
+        AddRow(main, "http://data.hu/get/5/nodot")
         StartAll(main)
         WaitUntil(Function() main.ListView1.Items.Count = 0)
         Assert.Equal("old", File.ReadAllText(dir & "Downloads/n.zip"))
         Assert.Equal(File.ReadAllBytes(Path.Combine(Site, "n.zip")), File.ReadAllBytes(dir & "Downloads/n(1).zip"))
+        Assert.Equal(File.ReadAllBytes(Path.Combine(Site, "nodot")), File.ReadAllBytes(dir & "Downloads/nodot(1)"))
         Assert.Equal("my note", File.ReadAllText(dir & "Downloads/n(1).zip.txt").Trim())
     End Sub
     <Fact>
     Public Sub ImportReadsBothFormatsAndReportsBadLines()
         Dim dir As String = NewWorkDir()
-        File.WriteAllLines(dir & "old.lft", {"http://data.hu/get/1/a.zip|5%|1 MB|50 KB|D/|note"})
+        File.WriteAllLines(dir & "old.lft", {"http://data.hu/get/1/a.zip|5%|1 MB|50 KB|D/|note", "", "rossz|sor"})
         File.WriteAllLines(dir & "links.txt", {"http://data.hu/get/2/b.bin", "rossz sor"})
         Dim main = ShowMain()
-        Dim linkErrors = AnswerMessageBoxes("Link Hiba", 1)
+        Dim linkErrors = AnswerMessageBoxes("Link Hiba", 2)
         AnswerFileDialog(main.OpenFileDialog1, dir & "old.lft")
         main.Button10.PerformActivate()
         main.OpenFileDialog1.FilterIndex = 3
         AnswerFileDialog(main.OpenFileDialog1, dir & "links.txt")
         main.Button10.PerformActivate()
         Assert.Equal({"http://data.hu/get/1/a.zip|5%|Szünetel|1 MB|50 KB| | |D/|note", "http://data.hu/get/2/b.bin|0%|Szünetel| | | | |Downloads/| "}, Rows(main.ListView1))
-        Assert.Equal(1, linkErrors())
+        Assert.Equal(2, linkErrors())
     End Sub
 
     <Fact>
@@ -166,6 +223,24 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub StartAndStopTakeOnlyTheSelectedRows()
+        NewWorkDir()
+        Serve("s1.bin", RandomBytes(400000))
+        File.WriteAllLines("DataGet.lft", {"http://data.hu/get/1/s1.bin|0%| | |Downloads/| ", "b|0%| | |Downloads/| ", "c|0%| | |Downloads/| "})
+        SetIni(45, "10")
+        SetIni(76, "True")
+        Dim main = ShowMain()
+        main.Button1.PerformActivate()
+        main.ListView1.Items(0).Selected = True
+        main.ListView1.Items(2).Selected = True
+        main.Button1.PerformActivate()
+        Assert.Equal({"Letöltés", "Szünetel", "Várakozás"}, main.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(2).Text))
+        main.Button2.PerformActivate()
+        Assert.Equal({"Szünetel", "Szünetel", "Szünetel"}, main.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(2).Text))
+        Assert.Equal(0, main.CurrSimDownloads)
+    End Sub
+
+    <Fact>
     Public Sub CopyAndExportGiveTheLinks()
         Dim dir As String = NewWorkDir()
         File.WriteAllLines("DataGet.lft", {"http://data.hu/get/1/a|0%| | |D/| ", "http://data.hu/get/2/b|0%| | |D/|n"})
@@ -196,6 +271,9 @@ Public Class MainWindowTests
         Dim target As TreeNode = main.TreeView1.Nodes(0)
         Dim point As Point = main.TreeView1.PointToScreen(New Point(target.Bounds.X + 5, target.Bounds.Y + 5))
         Dim drop As New DragEventArgs(New DataObject(DataFormats.StringFormat, main.GetItemText(main.ListView2)), 0, point.X, point.Y, DragDropEffects.Move, DragDropEffects.Move)
+        Assert.Equal(DragDropEffects.Move, DragEnter(main.TreeView1, drop.Data))
+        Assert.Equal(DragDropEffects.None, DragEnter(main.TreeView1, New DataObject(DataFormats.StringFormat, "szöveg" & vbCrLf)))
+        Assert.Equal(DragDropEffects.None, DragEnter(main.ListView1, New DataObject(DataFormats.FileDrop, {"/tmp/a.zip"})))
         GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main.TreeView1, {drop})
         Assert.Empty(Links(main.ListView2))
         Assert.Equal({"http://data.hu/get/3/c|0%|Szünetel| | | | |Downloads/| "}, Rows(main.ListView1))

@@ -15,8 +15,9 @@ Public Class ToolsTests
         Serve("b.bin", RandomBytes(1000))
         ShowMain().Button8.PerformActivate()
         Dim decrypter As DataGet2.Decrypter = DataGet2.My.MyProject.Forms.Decrypter
-        Clipboard.SetText("http://data.hu/get/1/a.zip" & vbCrLf & "http://data.hu/get/2/b.bin.html" & vbCrLf & "http://data.hu/get/9/dead.zip")
+        Clipboard.SetText("http://data.hu/get/1/a.zip" & vbCrLf & vbCrLf & "http://data.hu/get/2/b.bin.html" & vbCrLf & "http://data.hu/get/9/dead.zip" & vbCrLf)
         decrypter.Button3.PerformClick()
+        decrypter.Button2.PerformClick()
         decrypter.Button2.PerformClick()
         WaitUntil(Function() decrypter.Button4.Enabled)
         decrypter.Button4.PerformClick()
@@ -29,12 +30,19 @@ Public Class ToolsTests
         Serve("a.zip", RandomBytes(1000))
         ShowMain().Button9.PerformActivate()
         Dim checker As DataGet2.LinkChecker = DataGet2.My.MyProject.Forms.LinkChecker
-        checker.TextBox1.Text = "http://data.hu/get/1/a.zip" & vbCrLf & "http://data.hu/get/9/dead.zip"
+        checker.TextBox1.Text = "http://data.hu/get/1/a.zip" & vbCrLf & "x" & vbCrLf & "http://data.hu/get/9/dead.zip"
         checker.Button3.PerformClick()
-        WaitUntil(Function() checker.ListBox1.Items.Count = 2)
+        checker.Button3.PerformClick()
+        WaitUntil(Function() Not checker.BackgroundWorker1.IsBusy)
         Dim results = checker.ListBox1.Items.Cast(Of DataGet2.LinkChecker.TestClass)
         Assert.Equal({"http://data.hu/get/1/a.zip", "http://data.hu/get/9/dead.zip"}, results.Select(Function(t) t.Name))
         Assert.Equal({False, True}, results.Select(Function(t) t.Active))
+        checker.TextBox1.Text = "http://data.hu/get/1/a.zip" & vbCrLf & "http://data.hu/get/1/a.zip"
+        checker.Button3.PerformClick()
+        Threading.Thread.Sleep(2000) ' the first link is checked, and its result waits for the window
+        checker.Button2.PerformClick()
+        WaitUntil(Function() Not checker.BackgroundWorker1.IsBusy)
+        Assert.Empty(checker.ListBox1.Items)
     End Sub
 
     <Fact>
@@ -54,6 +62,20 @@ Public Class ToolsTests
         maintenance.Button2.PerformClick()
         Assert.False(File.Exists(dir & "Downloads/mtcetempfile.tmp"))
         Assert.Equal({"http://data.hu/get/5/m.zip"}, File.ReadAllLines(dir & "DataGet.mte"))
+    End Sub
+
+    <Fact>
+    Public Sub MaintenanceFallsDueAYearLaterAndTakesClipboardLinks()
+        NewWorkDir()
+        SetIni(17, Today.AddYears(-1).ToString("yyyy-MM-dd HH:mm:ss"))
+        Dim main = ShowMain()
+        Assert.InRange(main.NextMaintance, -300, 4)
+        main.Button12.PerformActivate()
+        Dim maintenance As DataGet2.Maintance = DataGet2.My.MyProject.Forms.Maintance
+        Clipboard.SetText("http://data.hu/get/5/m.zip" & vbCrLf & vbCrLf & "http://data.hu/get/6/n.zip.html" & vbCrLf)
+        maintenance.Button4.PerformClick()
+        Assert.Equal({"http://data.hu/get/5/m.zip", "http://data.hu/get/6/n.zip"}, maintenance.ListBox1.Items.Cast(Of String))
+        maintenance.Button2.PerformClick()
     End Sub
 
     ''' <summary>An RSS 2.0 feed with an item for each title; item n links to /n and is described as "dn".</summary>
@@ -84,12 +106,17 @@ Public Class ToolsTests
     <Fact>
     Public Sub RssReaderShowsEachChosenFeed()
         NewWorkDir()
+        StartHost()
+        Dim reader As DataGet2.RSSFeed = DataGet2.My.MyProject.Forms.RSSFeed
+        reader.ComboBox1.SelectedIndex = 3
+        WaitUntil(Function() Not reader.BackgroundWorker1.IsBusy)
+        Pump()
+        Assert.Null(reader.DataGridView1.DataSource)
         Dim titles As String()() = {New String() {"A1", "A2", "A3"}, New String() {"B1", "B2"}, New String() {"C1", "C2"}}
         For i As Integer = 0 To 2
             Serve("www.pirateclub.hu/index.php_act=rssout_id=" & {2, 4, 5}(i), Feed(titles(i)))
         Next
         ShowMain().Button21.PerformActivate()
-        Dim reader As DataGet2.RSSFeed = DataGet2.My.MyProject.Forms.RSSFeed
         For Each choice As Integer In {0, 1, 2, 0}
             reader.ComboBox1.SelectedIndex = choice
             WaitUntil(Function() reader.DataGridView1.DataSource IsNot Nothing AndAlso Not reader.BackgroundWorker1.IsBusy)
@@ -110,6 +137,7 @@ Public Class ToolsTests
         Assert.True(zone.Visible)
         Assert.Equal({New Point(200, 200), Color.FromArgb(-16777216)}, {CObj(zone.Location), zone.BackColor})
         Assert.Equal(0.8, zone.Opacity, 2)
+        Assert.Equal(DragDropEffects.None, DragEnter(zone, New DataObject(DataFormats.FileDrop, {"/tmp/a.zip"})))
         main.ListView1.Items(0).Selected = True
         main.Button1.PerformActivate()
         WaitUntil(Function() zone.Label1.Text.EndsWith("%"))

@@ -39,6 +39,33 @@ Public Class UpdateTests
     End Sub
 
     <Fact>
+    Public Sub UpdaterWithoutTheNewLayoutChangesNothing()
+        NewWorkDir()
+        Serve("update.example/updater.html", Encoding.UTF8.GetBytes("<html><head><title>data.hu</title></head><body></body></html>"))
+        File.WriteAllText("DataGet2.exe", "old exe")
+        File.WriteAllText("DataGetUpdate.exe", "new exe")
+        Dim aborted = AnswerMessageBoxes("Updater", 1)
+        Dim updater As Global.Updater.Form1 = Global.Updater.My.MyProject.Forms.Form1
+        updater.Show()
+        WaitUntil(Function() updater.IsDisposed)
+        Assert.Equal(1, aborted())
+        Assert.Equal({"old exe", "new exe", 77}, {File.ReadAllText("DataGet2.exe"), File.ReadAllText("DataGetUpdate.exe"), CObj(File.ReadAllLines("DataGet.ini").Length)})
+    End Sub
+
+    <Fact>
+    Public Sub ClosingWithAnUpdateRunsTheUpdaterOfTheProgramFolder()
+        Dim dir As String = NewWorkDir()
+        Serve("update.example/updater.html", Encoding.UTF8.GetBytes("<html><head><title>12|32|32</title></head><body></body></html>"))
+        File.WriteAllText("DataGetUpdate.exe", "new exe")
+        Environment.SetEnvironmentVariable("http_proxy", CType(Net.WebRequest.DefaultWebProxy, Net.WebProxy).Address.ToString())
+        Dim main = ShowMain()
+        main.RunUpdateAfterClose = True
+        main.Close()
+        WaitUntil(Function() Not File.Exists(dir & "DataGetUpdate.exe"))
+        Assert.Equal("new exe", File.ReadAllText(dir & "DataGet2.exe"))
+    End Sub
+
+    <Fact>
     Public Sub UpdaterSwapsTheExeAndMigratesTheSettings()
         Dim dir As String = NewWorkDir()
         Serve("update.example/updater.html", Encoding.UTF8.GetBytes("<html><head><title>12|32|32</title></head><body></body></html>"))
