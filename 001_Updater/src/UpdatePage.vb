@@ -2,23 +2,23 @@ Imports System.Text.RegularExpressions
 Imports System.Net
 Imports System.IO
 
-Module module1
+Module UpdatePage
     Public title, body As String
 
     Function GetPage(ByVal pageUrl As String) As String
-        Dim foo As String = ""
+        Dim pageText As String = ""
 
         Try
             Dim request As HttpWebRequest = _
                  DirectCast(WebRequest.Create(pageUrl), HttpWebRequest)
             Dim response As HttpWebResponse = DirectCast(request.GetResponse(), HttpWebResponse)
             Using reader As New IO.StreamReader(response.GetResponseStream())
-                foo = reader.ReadToEnd()
+                pageText = reader.ReadToEnd()
             End Using
         Catch ex As Exception
             MsgBox("Frissítési információk nem elérhetőek. Hiba oka:" & vbCrLf & ex.Message)
         End Try
-        Return foo
+        Return pageText
     End Function
 
     Function ExtractTitle(ByVal page As String) As String
