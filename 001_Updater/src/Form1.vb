@@ -11,8 +11,8 @@ Public Class Form1
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         Dim i, j As Integer
         Dim kell As Boolean = True
-        Dim v1, v3 As String
-        Dim v11, v22 As String
+        Dim firstPart, lastPart As String
+        Dim newMiddle, oldMiddle As String
         Dim probak As Integer = 0
 
         ' Without the new layout ("n|n|n") in the update page's title nothing is changed.
@@ -21,22 +21,22 @@ Public Class Form1
             Me.Dispose()
             Exit Sub
         End If
-        v11 = ""
-        v1 = Microsoft.VisualBasic.Left(title, InStr(title, "|") - 1)
-        v3 = Microsoft.VisualBasic.Right(title, Len(title) - InStrRev(title, "|"))
-        For i = Len(v1) + 1 To Len(title) - Len(v3) - 2
-            v11 = v11 + title(i)
+        newMiddle = ""
+        firstPart = Microsoft.VisualBasic.Left(title, InStr(title, "|") - 1)
+        lastPart = Microsoft.VisualBasic.Right(title, Len(title) - InStrRev(title, "|"))
+        For i = Len(firstPart) + 1 To Len(title) - Len(lastPart) - 2
+            newMiddle = newMiddle + title(i)
         Next
 
         ProgressBar1.Value = 33
 
-        Dim TempFile As System.IO.StreamReader
-        Dim TempFileUjIni As System.IO.StreamWriter
+        Dim OldIni As System.IO.StreamReader
+        Dim NewIni As System.IO.StreamWriter
 
-        Dim myDarab, myDot, myMar As Integer
-        myDarab = Val(v1)
-        myDot = Val(v11)
-        myMar = Val(v3)
+        Dim newTexts, newNumbers, newFlags As Integer
+        newTexts = Val(firstPart)
+        newNumbers = Val(newMiddle)
+        newFlags = Val(lastPart)
 
         If My.Computer.FileSystem.FileExists(My.Computer.FileSystem.CurrentDirectory & "\DataGetUpdate.exe") Then
             While kell
@@ -61,7 +61,7 @@ Public Class Form1
                 End Try
             End While
 
-            ProgressBar1.Value = ProgressBar1.Value + 33.333333333333336
+            ProgressBar1.Value = ProgressBar1.Value + 33
         Else
 
             MsgBox("Nem végezhető el a frissítés: Nincs letöltve frissített futtatható állomány. Frissítés megszakítva.", MsgBoxStyle.Critical)
@@ -69,55 +69,55 @@ Public Class Form1
             End
         End If
 
-        TempFile = System.IO.File.OpenText(System.IO.Directory.GetCurrentDirectory & "\DataGet.ini")
-        title = TempFile.ReadLine
+        OldIni = System.IO.File.OpenText(System.IO.Directory.GetCurrentDirectory & "\DataGet.ini")
+        title = OldIni.ReadLine
         ' An ini whose first line has no "|" is in no known layout, and is left as it is.
         If InStr(title, "|") = 0 Then
-            TempFile.Close()
+            OldIni.Close()
             Me.Dispose()
             Exit Sub
         End If
 
-        v22 = ""
-        v1 = Microsoft.VisualBasic.Left(title, InStr(title, "|") - 1)
-        v3 = Microsoft.VisualBasic.Right(title, Len(title) - InStrRev(title, "|"))
-        For i = Len(v1) + 1 To Len(title) - Len(v3) - 2
-            v22 = v22 + title(i)
+        oldMiddle = ""
+        firstPart = Microsoft.VisualBasic.Left(title, InStr(title, "|") - 1)
+        lastPart = Microsoft.VisualBasic.Right(title, Len(title) - InStrRev(title, "|"))
+        For i = Len(firstPart) + 1 To Len(title) - Len(lastPart) - 2
+            oldMiddle = oldMiddle + title(i)
         Next
 
-        Dim Darab, Dot, mar As Integer
-        Darab = Val(v1)
-        Dot = Val(v22)
-        mar = Val(v3)
+        Dim oldTexts, oldNumbers, oldFlags As Integer
+        oldTexts = Val(firstPart)
+        oldNumbers = Val(oldMiddle)
+        oldFlags = Val(lastPart)
 
-        TempFileUjIni = System.IO.File.CreateText(System.IO.Directory.GetCurrentDirectory & "\DataGet.new")
-        TempFileUjIni.WriteLine(myDarab & "|" & myDot & "|" & myMar)
+        NewIni = System.IO.File.CreateText(System.IO.Directory.GetCurrentDirectory & "\DataGet.new")
+        NewIni.WriteLine(newTexts & "|" & newNumbers & "|" & newFlags)
 
-        For i = 1 To Darab
-            TempFileUjIni.WriteLine(TempFile.ReadLine)
+        For i = 1 To oldTexts
+            NewIni.WriteLine(OldIni.ReadLine)
 
         Next
-        For i = 1 To myDarab - Darab
-            TempFileUjIni.WriteLine("Nincs file")
+        For i = 1 To newTexts - oldTexts
+            NewIni.WriteLine("Nincs file")
         Next
 
-        For j = 1 To Dot
-            TempFileUjIni.WriteLine(TempFile.ReadLine)
+        For j = 1 To oldNumbers
+            NewIni.WriteLine(OldIni.ReadLine)
         Next
-        For j = 1 To myDot - Dot
-            TempFileUjIni.WriteLine("0")
-        Next
-
-        For j = 1 To mar
-            TempFileUjIni.WriteLine(TempFile.ReadLine)
+        For j = 1 To newNumbers - oldNumbers
+            NewIni.WriteLine("0")
         Next
 
-        For j = 1 To myMar - mar
-            TempFileUjIni.WriteLine("False")
+        For j = 1 To oldFlags
+            NewIni.WriteLine(OldIni.ReadLine)
         Next
 
-        TempFileUjIni.Close()
-        TempFile.Close()
+        For j = 1 To newFlags - oldFlags
+            NewIni.WriteLine("False")
+        Next
+
+        NewIni.Close()
+        OldIni.Close()
 
         My.Computer.FileSystem.DeleteFile(My.Computer.FileSystem.CurrentDirectory & "\DataGet.ini")
         My.Computer.FileSystem.RenameFile(My.Computer.FileSystem.CurrentDirectory & "\DataGet.new", "DataGet.ini")
