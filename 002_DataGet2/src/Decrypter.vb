@@ -133,7 +133,7 @@ Public Class Decrypter
     Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         ' Only the first pending link is resolved per run. AddLinks removes it, so the next run
         ' gets the following one.
-        Call module4.Main(ListBox1.Items(0))
+        Call DirectLink.Main(ListBox1.Items(0))
         Dim cl2 As New ChangeListbox2(AddressOf Me.AddLinks)
 
         ' AddLinks changes controls, so it runs on the UI thread through Invoke.
@@ -142,10 +142,10 @@ Public Class Decrypter
 
     Private Sub AddLinks()
         ' An empty result, as from a page that could not be fetched, is listed as a dead link.
-        If module4.downloadlink = "" Then
+        If DirectLink.downloadlink = "" Then
             ListBox2.Items.Add("Halott link")
         Else
-            ListBox2.Items.Add(module4.downloadlink)
+            ListBox2.Items.Add(DirectLink.downloadlink)
         End If
         ListBox1.Items.RemoveAt(0)
         Label2.Text = "Dekriptálás, türelem!"

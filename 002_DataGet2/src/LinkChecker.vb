@@ -93,7 +93,7 @@ Public Class LinkChecker
                     ' dropped.
                     If Len(temp) > 4 Then
                         If temp(0) = vbLf Then temp = Strings.Right(temp, Len(temp) - 1)
-                        module2.Main(temp)
+                        LinkStatus.Main(temp)
                         Inv = AddressOf Me.ListBoxInsert
                         ' Invoke waits for the UI thread, so isAlive is read before the next Main
                         ' call overwrites it.
@@ -110,7 +110,7 @@ Public Class LinkChecker
         ' A result that comes after the cancel button is dropped.
         If BackgroundWorker1.CancellationPending Then Exit Sub
         ' isAlive is -1 when the marker was not found.
-        If module2.isAlive <> -1 Then
+        If LinkStatus.isAlive <> -1 Then
             ListBox1.Items.Add(New TestClass(False, mit))
         Else
             ListBox1.Items.Add(New TestClass(True, mit))

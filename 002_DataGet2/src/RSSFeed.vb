@@ -91,7 +91,7 @@ Public Class RSSFeed
             nTitleIndex = rssData.Tables(1).Columns("title").Ordinal
             nDescriptionIndex = rssData.Tables(1).Columns("description").Ordinal
 
-            module1.title = arrItemArray.GetValue(nTitleIndex).ToString
+            UpdatePage.title = arrItemArray.GetValue(nTitleIndex).ToString
             strDescription = arrItemArray.GetValue(nDescriptionIndex).ToString
 
         Catch ex As Exception

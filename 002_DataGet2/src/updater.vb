@@ -8,7 +8,7 @@ Public Class Updater
         Button2.Enabled = False
     End Sub
     Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
-        module1.Main()
+        UpdatePage.Main()
     End Sub
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         Label4.Text = title
@@ -30,7 +30,7 @@ Public Class Updater
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Form1.ListView1.Items.Insert(0, Trim(module1.body), 0)
+        Form1.ListView1.Items.Insert(0, Trim(UpdatePage.body), 0)
         With Form1.ListView1.Items(0).SubItems
             .Add(" ")
             .Add("Szünetel")

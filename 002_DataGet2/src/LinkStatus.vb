@@ -3,8 +3,7 @@ Imports System.Net
 Imports System.Text
 Imports System.Text.RegularExpressions
 
-Module module2
-    Public First As Integer
+Module LinkStatus
     Public isAlive As Integer
     Public Function GetPage(ByVal pageUrl As String) As String
         Dim sb As New StringBuilder

@@ -3,7 +3,7 @@ Imports System.IO
 Imports System.Text
 Imports System.Text.RegularExpressions
 
-Module module4
+Module DirectLink
 
     ''' <summary>
     ''' Set by Main and read by the form's AddLinks. The local in ExtractBody hides it.

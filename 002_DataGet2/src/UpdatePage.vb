@@ -2,7 +2,7 @@ Imports System.Net
 Imports System.IO
 Imports System.Text
 Imports System.Text.RegularExpressions
-Module module1
+Module UpdatePage
 #Region "Subs to get and process our sample web page"
 
     Public title As String
