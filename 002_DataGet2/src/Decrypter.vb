@@ -35,7 +35,7 @@ Public Class Decrypter
         Dim counter As Integer
         Dim counter2 As Integer
         Dim add As String = ""
-        Dim add2
+        Dim add2 As String
         Dim bool As Boolean = False
 
         If Clipboard.ContainsText = True Then

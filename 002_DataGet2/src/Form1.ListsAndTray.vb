@@ -115,8 +115,8 @@ Partial Public Class Form1
         Dim pPoint As Point
         ' Drop coordinates are in screen space and must be converted before GetNodeAt.
         pPoint = New Point(e.X, e.Y)
-        pPoint = CType(tv.PointToClient(pPoint), Point)
-        nNode = CType(sender, TreeView).GetNodeAt(pPoint)
+        pPoint = tv.PointToClient(pPoint)
+        nNode = tv.GetNodeAt(pPoint)
         If nNode Is Nothing Then
             Exit Sub
         End If

@@ -123,9 +123,9 @@ Partial Public Class Form1
                 Case 0
                     SplitContainer2.BackColor = Color.LightSteelBlue
                 Case 1
-                    SplitContainer2.BackColor = Color.FromArgb(CType(-11842741, Integer))
+                    SplitContainer2.BackColor = Color.FromArgb(-11842741)
                 Case 2
-                    SplitContainer2.BackColor = Color.FromArgb(CType(-3683886, Integer))
+                    SplitContainer2.BackColor = Color.FromArgb(-3683886)
                 Case 3
                     SplitContainer2.BackColor = Color.FromName("Control")
             End Select

@@ -5,10 +5,6 @@ Imports System.IO
 Partial Public Class Form1
     Inherits Divelements.SandRibbon.RibbonForm
 
-#Region "Fõváltózók"
-
-#End Region
-
 #Region "ContextMenu"
     Private Sub ContextMenuStrip2_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip2.Opening
         If ShowGraphZone = True Then

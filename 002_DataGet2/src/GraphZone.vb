@@ -141,7 +141,6 @@ Public Class GraphZone
             Form1.GraphZoneY = newPoint.Y
         End If
     End Sub
-    Dim counter As Integer
     Public GraphPen As New Pen(Form1.GraphZoneGraphColor)
     ''' <summary>
     ''' Indices 1..36 hold one bar height in pixels per tick; index 0 is not used.

@@ -1,5 +1,5 @@
 Public Class Maintance
-    Public Time, Pstep As Integer
+    Public Pstep As Integer
     Public tempfile As String
 
     Private Sub Maintance_Load() Handles MyBase.Load
@@ -68,7 +68,6 @@ Public Class Maintance
                                          Handles BackgroundWorker1.DoWork
         Dim i As Integer
         For i = 0 To ListBox1.Items.Count - 1
-            Time = 0
             LinkExtractor.Main(CStr(ListBox1.Items.Item(i)))
             ' downloadlink is read right after Main has run for this list entry. The partial data
             ' goes to tempfile, which Button2_Click deletes.
@@ -89,7 +88,7 @@ Public Class Maintance
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim i, j As Integer
         Dim clipboardtext As String
-        Dim temptext As Object
+        Dim temptext As String
         Dim error1 As Boolean = False
         Dim buffer2 As String = ""
         If Clipboard.ContainsText = True Then

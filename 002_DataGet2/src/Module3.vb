@@ -33,7 +33,7 @@ Module module3
     Public Function ExtractBody(ByVal page As String) As String
 
         Dim i, result As Integer
-        Dim pageContent, link1, link2, funct As String
+        Dim pageContent, link1, funct As String
 
 
         link1 = "http://dlp"

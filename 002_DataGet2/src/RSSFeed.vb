@@ -75,8 +75,7 @@ Public Class RSSFeed
 
         Dim Request As System.Net.HttpWebRequest
         Dim nTitleIndex, nDescriptionIndex As Integer
-        Dim strTitle, strDescription As String
-        Dim nColumnIndex As Integer
+        Dim strDescription As String
         Dim arrItemArray As Object()
 
 

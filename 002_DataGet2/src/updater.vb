@@ -3,7 +3,7 @@ Public Class Updater
 
     Private Sub Updater_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.LocalRenderer = Form1.RibbonManager1.Renderer
-        Label3.Text = "2.09"
+        Label3.Text = Form1.Version
         BackgroundWorker1.RunWorkerAsync()
         Button2.Enabled = False
     End Sub
