@@ -188,145 +188,145 @@ Partial Public Class Form1
             End If
             ' Only the exact text "True" counts as true. "true", an empty line or anything else
             ' gives False.
-            Dim str1 As String = oRead.ReadLine
-            If str1 = "True" Then
+            Dim flag As String = oRead.ReadLine
+            If flag = "True" Then
                 StartDLAfterAdd = True
             Else
                 StartDLAfterAdd = False
             End If
-            str1 = oRead.ReadLine
+            flag = oRead.ReadLine
 
-            If str1 = "True" Then
+            If flag = "True" Then
                 StartWithWindows = True
             Else
                 StartWithWindows = False
             End If
 
-            str1 = oRead.ReadLine
-            If str1 = "True" Then
+            flag = oRead.ReadLine
+            If flag = "True" Then
                 StartMinimized = True
             Else
                 StartMinimized = False
             End If
-            str1 = oRead.ReadLine
-            If str1 = "True" Then
+            flag = oRead.ReadLine
+            If flag = "True" Then
                 StartDLatStart = True
             Else
                 StartDLatStart = False
             End If
-            str1 = oRead.ReadLine
-            If str1 = "True" Then
+            flag = oRead.ReadLine
+            If flag = "True" Then
                 UpdateAtStart = True
             Else
                 UpdateAtStart = False
             End If
-            str1 = oRead.ReadLine
-            If str1 = "True" Then
+            flag = oRead.ReadLine
+            If flag = "True" Then
                 DonTShowAtTaskBarWhenMinimized = True
             Else
                 DonTShowAtTaskBarWhenMinimized = False
             End If
-            str1 = oRead.ReadLine
-            If str1 = "True" Then
+            flag = oRead.ReadLine
+            If flag = "True" Then
                 StatusAtBorder = True
             Else
                 StatusAtBorder = False
             End If
-            str1 = oRead.ReadLine
-            If str1 = "True" Then
+            flag = oRead.ReadLine
+            If flag = "True" Then
                 WatchClipboard = True
             Else
                 WatchClipboard = False
             End If
-            str1 = oRead.ReadLine
-            If str1 = "True" Then
+            flag = oRead.ReadLine
+            If flag = "True" Then
                 AfterDownload = True
             Else
                 AfterDownload = False
             End If
-            str1 = oRead.ReadLine
-            If str1 = "True" Then
+            flag = oRead.ReadLine
+            If flag = "True" Then
                 CheckFreeSpaceBeforeDL = True
             Else
                 CheckFreeSpaceBeforeDL = False
             End If
-            str1 = oRead.ReadLine
-            If str1 = "True" Then
+            flag = oRead.ReadLine
+            If flag = "True" Then
                 PutBackInListIfDLBroke = True
             Else
                 PutBackInListIfDLBroke = False
             End If
-            str1 = oRead.ReadLine
-            If str1 = "True" Then
+            flag = oRead.ReadLine
+            If flag = "True" Then
                 DonTOverwriteExistingFiles = True
             Else
                 DonTOverwriteExistingFiles = False
             End If
-            str1 = oRead.ReadLine
-            If str1 = "True" Then
+            flag = oRead.ReadLine
+            If flag = "True" Then
                 ShowBubbleAtDLFinished = True
             Else
                 ShowBubbleAtDLFinished = False
             End If
 
-            str1 = oRead.ReadLine
-            If str1 = "True" Then
+            flag = oRead.ReadLine
+            If flag = "True" Then
                 AutoMaintance = True
             Else
                 AutoMaintance = False
             End If
 
-            str1 = oRead.ReadLine
-            If str1 = "True" Then
+            flag = oRead.ReadLine
+            If flag = "True" Then
                 NoticeNearByMaintance = True
             Else
                 NoticeNearByMaintance = False
             End If
 
-            str1 = oRead.ReadLine
-            If str1 = "True" Then
+            flag = oRead.ReadLine
+            If flag = "True" Then
                 ShowGraphZone = True
             Else
                 ShowGraphZone = False
             End If
 
-            str1 = oRead.ReadLine
-            If str1 = "True" Then
+            flag = oRead.ReadLine
+            If flag = "True" Then
                 BubbleAfterUpload = True
             Else
                 BubbleAfterUpload = False
             End If
 
-            str1 = oRead.ReadLine
-            If str1 = "True" Then
+            flag = oRead.ReadLine
+            If flag = "True" Then
                 InstantCopyToMainTance = True
             Else
                 InstantCopyToMainTance = False
             End If
 
-            str1 = oRead.ReadLine
-            If str1 = "True" Then
+            flag = oRead.ReadLine
+            If flag = "True" Then
                 ShutdownAfterFinishedUpload = True
             Else
                 ShutdownAfterFinishedUpload = False
             End If
 
-            str1 = oRead.ReadLine
-            If str1 = "True" Then
+            flag = oRead.ReadLine
+            If flag = "True" Then
                 RSSFeedStart = True
             Else
                 RSSFeedStart = False
             End If
 
-            str1 = oRead.ReadLine
-            If str1 = "True" Then
+            flag = oRead.ReadLine
+            If flag = "True" Then
                 AutomaticCellSize = True
             Else
                 AutomaticCellSize = False
             End If
 
-            str1 = oRead.ReadLine
-            If str1 = "True" Then
+            flag = oRead.ReadLine
+            If flag = "True" Then
                 ScheuldeEnabled = True
             Else
                 ScheuldeEnabled = False
@@ -334,30 +334,30 @@ Partial Public Class Form1
 
             ' Seven lines, one per day, go into ScheuldeDays(1) to ScheuldeDays(7).
             For i = 1 To 7
-                str1 = oRead.ReadLine
-                If str1 = "True" Then
+                flag = oRead.ReadLine
+                If flag = "True" Then
                     ScheuldeDays(i) = True
                 Else
                     ScheuldeDays(i) = False
                 End If
             Next
 
-            str1 = oRead.ReadLine
-            If str1 = "True" Then
+            flag = oRead.ReadLine
+            If flag = "True" Then
                 AntiVirusEnabled = True
             Else
                 AntiVirusEnabled = False
             End If
 
-            str1 = oRead.ReadLine
-            If str1 = "True" Then
+            flag = oRead.ReadLine
+            If flag = "True" Then
                 SpeedLimitEnabled = True
             Else
                 SpeedLimitEnabled = False
             End If
 
-            str1 = oRead.ReadLine
-            If str1 = "True" Then
+            flag = oRead.ReadLine
+            If flag = "True" Then
                 ProxyEnabled = True
             Else
                 ProxyEnabled = False
@@ -410,7 +410,7 @@ Partial Public Class Form1
         End If
         'TOPLISTA BETÖLTÉSE
         Dim x1, x2, x4 As Integer
-        Dim link, s1, s2, s3, s4, s5, s6, s7, s8, s9, x6 As String
+        Dim lftLine, link, lastField, middle, inner, totalSize, percent, downloadedSize, folder, sizeText, hisLine As String
         str = System.IO.File.Open(System.IO.Directory.GetCurrentDirectory & "\DataGet.lft", IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite)
         oRead = New IO.StreamReader(str)
         oRead.BaseStream.Seek(0, IO.SeekOrigin.Begin)
@@ -418,30 +418,30 @@ Partial Public Class Form1
         ' columns a, b, "Szünetel", c, d, blank, blank, e, f. With fewer bars, InStr returns 0 and
         ' Left gets length -1, which throws.
         While oRead.Peek <> -1
-            link = oRead.ReadLine
-            s3 = ""
-            s4 = ""
-            s1 = Strings.Left(link, InStr(link, "|") - 1)
-            s2 = Strings.Right(link, Len(link) - InStrRev(link, "|"))
-            For x1 = Len(s1) + 1 To Len(link) - Len(s2) - 2
-                s3 = s3 & link.Chars(x1)
+            lftLine = oRead.ReadLine
+            middle = ""
+            inner = ""
+            link = Strings.Left(lftLine, InStr(lftLine, "|") - 1)
+            lastField = Strings.Right(lftLine, Len(lftLine) - InStrRev(lftLine, "|"))
+            For x1 = Len(link) + 1 To Len(lftLine) - Len(lastField) - 2
+                middle = middle & lftLine.Chars(x1)
             Next
-            s6 = Strings.Left(s3, InStr(s3, "|") - 1)
-            s8 = Strings.Right(s3, Len(s3) - InStrRev(s3, "|"))
-            For x2 = Len(s6) + 1 To Len(s3) - Len(s8) - 2
-                s4 = s4 & s3.Chars(x2)
+            percent = Strings.Left(middle, InStr(middle, "|") - 1)
+            folder = Strings.Right(middle, Len(middle) - InStrRev(middle, "|"))
+            For x2 = Len(percent) + 1 To Len(middle) - Len(folder) - 2
+                inner = inner & middle.Chars(x2)
             Next
-            s5 = Strings.Left(s4, InStr(s4, "|") - 1)
-            s7 = Strings.Right(s4, Len(s4) - InStrRev(s4, "|"))
-            ListView1.Items.Add(s1, 0)
-            ListView1.Items.Item(ListView1.Items.Count - 1).SubItems.Add(s6)
+            totalSize = Strings.Left(inner, InStr(inner, "|") - 1)
+            downloadedSize = Strings.Right(inner, Len(inner) - InStrRev(inner, "|"))
+            ListView1.Items.Add(link, 0)
+            ListView1.Items.Item(ListView1.Items.Count - 1).SubItems.Add(percent)
             ListView1.Items.Item(ListView1.Items.Count - 1).SubItems.Add("Szünetel")
-            ListView1.Items.Item(ListView1.Items.Count - 1).SubItems.Add(s5)
-            ListView1.Items.Item(ListView1.Items.Count - 1).SubItems.Add(s7)
+            ListView1.Items.Item(ListView1.Items.Count - 1).SubItems.Add(totalSize)
+            ListView1.Items.Item(ListView1.Items.Count - 1).SubItems.Add(downloadedSize)
             ListView1.Items.Item(ListView1.Items.Count - 1).SubItems.Add(" ")
             ListView1.Items.Item(ListView1.Items.Count - 1).SubItems.Add(" ")
-            ListView1.Items.Item(ListView1.Items.Count - 1).SubItems.Add(s8)
-            ListView1.Items.Item(ListView1.Items.Count - 1).SubItems.Add(s2)
+            ListView1.Items.Item(ListView1.Items.Count - 1).SubItems.Add(folder)
+            ListView1.Items.Item(ListView1.Items.Count - 1).SubItems.Add(lastField)
         End While
         str.Close()
         oRead.Close()
@@ -453,35 +453,35 @@ Partial Public Class Form1
         ' since only they add an item for the following SubItems.Add calls. Image 5 marks the two
         ' failure texts, image 4 a success.
         While oRead.Peek <> -1
-            x6 = oRead.ReadLine
-            s9 = ""
-            s1 = Strings.Left(x6, InStr(x6, "|") - 1)
-            s2 = Strings.Right(x6, Len(x6) - InStrRev(x6, "|"))
-            For x4 = Len(s1) + 1 To Len(x6) - Len(s2) - 2
-                s9 = s9 & x6.Chars(x4)
+            hisLine = oRead.ReadLine
+            sizeText = ""
+            link = Strings.Left(hisLine, InStr(hisLine, "|") - 1)
+            lastField = Strings.Right(hisLine, Len(hisLine) - InStrRev(hisLine, "|"))
+            For x4 = Len(link) + 1 To Len(hisLine) - Len(lastField) - 2
+                sizeText = sizeText & hisLine.Chars(x4)
             Next
-            If s2 = "Halott/Nem létező Link" Then
-                ListView2.Items.Add(s1, 5)
+            If lastField = "Halott/Nem létező Link" Then
+                ListView2.Items.Add(link, 5)
             End If
-            If s2 = "Nem volt elég szabad hely a letöltéshez" Then
-                ListView2.Items.Add(s1, 5)
+            If lastField = "Nem volt elég szabad hely a letöltéshez" Then
+                ListView2.Items.Add(link, 5)
             End If
-            If s2 = "Sikeresen letöltve" Then
-                ListView2.Items.Add(s1, 4)
+            If lastField = "Sikeresen letöltve" Then
+                ListView2.Items.Add(link, 4)
             End If
-            ListView2.Items.Item(ListView2.Items.Count - 1).SubItems.Add(s9)
-            ListView2.Items.Item(ListView2.Items.Count - 1).SubItems.Add(s2)
+            ListView2.Items.Item(ListView2.Items.Count - 1).SubItems.Add(sizeText)
+            ListView2.Items.Item(ListView2.Items.Count - 1).SubItems.Add(lastField)
         End While
         str.Close()
         oRead.Close()
         'DIALOGUE LIST BETÖLTÉSE
-        Dim x5 As String
+        Dim dliLine As String
         str = System.IO.File.Open(System.IO.Directory.GetCurrentDirectory & "\DataGet.dli", IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite)
         oRead = New IO.StreamReader(str)
         oRead.BaseStream.Seek(0, IO.SeekOrigin.Begin)
         While oRead.Peek <> -1
-            x5 = oRead.ReadLine
-            ListView3.Items.Add(x5, 5)
+            dliLine = oRead.ReadLine
+            ListView3.Items.Add(dliLine, 5)
         End While
         str.Close()
         oRead.Close()

@@ -195,30 +195,30 @@ Partial Public Class Form1
     End Sub
     Private Sub Button5_Activate() Handles Button5.Activate
         Dim IndexMatrix As ListView.SelectedIndexCollection
-        Dim deadList As Object
+        Dim movedItem As ListViewItem
         IndexMatrix = ListView1.SelectedIndices()
         For a = 0 To ListView1.Items.Count - 1
             ' Row 0 never moves up. Example: a selected row at 3 goes to 2 and the former row 2
             ' becomes 3.
             If IndexMatrix.Contains(a) = True And Not a = 0 Then
-                deadList = ListView1.Items(a)
+                movedItem = ListView1.Items(a)
                 ListView1.Items.RemoveAt(a)
-                ListView1.Items.Insert(a - 1, deadList)
+                ListView1.Items.Insert(a - 1, movedItem)
                 ListView1.Items(a - 1).EnsureVisible()
             End If
         Next
     End Sub
     Private Sub Button6_Activate() Handles Button6.Activate
         Dim IndexMatrix As ListView.SelectedIndexCollection
-        Dim deadList As Object
+        Dim movedItem As ListViewItem
         IndexMatrix = ListView1.SelectedIndices()
         For a = ListView1.Items.Count - 1 To 0 Step -1
             ' Mirror of the move up: the list is walked from the end and the last row never moves
             ' down.
             If IndexMatrix.Contains(a) = True And Not a = ListView1.Items.Count - 1 Then
-                deadList = ListView1.Items(a)
+                movedItem = ListView1.Items(a)
                 ListView1.Items.RemoveAt(a)
-                ListView1.Items.Insert(a + 1, deadList)
+                ListView1.Items.Insert(a + 1, movedItem)
                 ListView1.Items(a + 1).EnsureVisible()
             End If
         Next
@@ -284,9 +284,9 @@ Partial Public Class Form1
         LinkChecker.Show()
     End Sub
     Private Sub Button10_Activate() Handles Button10.Activate
-        Dim dir, d As String
+        Dim dir, line As String
         Dim FileReader As StreamReader
-        Dim rOpen As Boolean
+        Dim badLink As Boolean
         ' The file dialog can change the current directory, so it is saved here and restored after
         ' reading.
         dir = System.IO.Directory.GetCurrentDirectory()
@@ -296,13 +296,13 @@ Partial Public Class Form1
             ' Filters 2 and 3 read one link per line; any other filter reads pipe-separated lines.
             If OpenFileDialog1.FilterIndex = 2 Or OpenFileDialog1.FilterIndex = 3 Then
                 Do While FileReader.Peek <> -1 'legfelsõ-linkekbõl újabb link hozzáörása
-                    d = FileReader.ReadLine()
-                    d = Trim(d)
+                    line = FileReader.ReadLine()
+                    line = Trim(line)
                     ' InStr returns 1 only when the trimmed line starts with the prefix. Anything
-                    ' else, blank lines included, sets rOpen and is reported once after the whole
+                    ' else, blank lines included, sets badLink and is reported once after the whole
                     ' file is read.
-                    If InStr(d, "http://data.hu/get/") = 1 Then
-                        ListView1.Items.Add(d, 0)
+                    If InStr(line, "http://data.hu/get/") = 1 Then
+                        ListView1.Items.Add(line, 0)
                         ' Each row gets eight subitems so every column index used elsewhere
                         ' exists.
                         ListView1.Items(ListView1.Items.Count - 1).SubItems.Add("0%")
@@ -314,54 +314,54 @@ Partial Public Class Form1
                         ListView1.Items(ListView1.Items.Count - 1).SubItems.Add(Target)
                         ListView1.Items(ListView1.Items.Count - 1).SubItems.Add(" ")
                     Else
-                        rOpen = True
+                        badLink = True
                     End If
                 Loop
                 FileReader.Close()
             Else 'Link hozzáadása datgváges modban
                 Do While FileReader.Peek <> -1
-                    d = FileReader.ReadLine()
+                    line = FileReader.ReadLine()
                     ' A line without the five "|" of a saved row is reported like a bad link.
-                    If Split(d, "|").Length < 6 Then
-                        rOpen = True
+                    If Split(line, "|").Length < 6 Then
+                        badLink = True
                         Continue Do
                     End If
-                    Dim b, er, subdir, targetdir As String
-                    b = ""
-                    er = ""
-                    Dim tname, filesize, filedir, filetarget As String
-                    ' tname is the text before the first "|" and filesize the text after the last
-                    ' one. The middle fields fill columns 1, 3, 4 and 7, and filesize goes to
+                    Dim middle, inner, percent, totalSize As String
+                    middle = ""
+                    inner = ""
+                    Dim link, note, folder, downloadedSize As String
+                    ' link is the text before the first "|" and note the text after the last
+                    ' one. The middle fields fill columns 1, 3, 4 and 7, and note goes to
                     ' column 8.
-                    tname = Strings.Left(d, InStr(d, "|") - 1)
-                    filesize = Strings.Right(d, Len(d) - InStrRev(d, "|"))
+                    link = Strings.Left(line, InStr(line, "|") - 1)
+                    note = Strings.Right(line, Len(line) - InStrRev(line, "|"))
                     Dim i, o As Integer
-                    For i = Len(tname) + 1 To Len(d) - Len(filesize) - 2
-                        b = b & d(i)
+                    For i = Len(link) + 1 To Len(line) - Len(note) - 2
+                        middle = middle & line(i)
                     Next
-                    subdir = Strings.Left(b, InStr(b, "|") - 1)
-                    filedir = Strings.Right(b, Len(b) - InStrRev(b, "|"))
-                    For o = Len(subdir) + 1 To Len(b) - Len(filedir) - 2
-                        er = er & b(o)
+                    percent = Strings.Left(middle, InStr(middle, "|") - 1)
+                    folder = Strings.Right(middle, Len(middle) - InStrRev(middle, "|"))
+                    For o = Len(percent) + 1 To Len(middle) - Len(folder) - 2
+                        inner = inner & middle(o)
                     Next
-                    targetdir = Strings.Left(er, InStr(er, "|") - 1)
-                    filetarget = Strings.Right(er, Len(er) - InStrRev(er, "|"))
+                    totalSize = Strings.Left(inner, InStr(inner, "|") - 1)
+                    downloadedSize = Strings.Right(inner, Len(inner) - InStrRev(inner, "|"))
 
-                    ListView1.Items.Add(tname, 0)
-                    ListView1.Items(ListView1.Items.Count - 1).SubItems.Add(subdir)
+                    ListView1.Items.Add(link, 0)
+                    ListView1.Items(ListView1.Items.Count - 1).SubItems.Add(percent)
                     ListView1.Items(ListView1.Items.Count - 1).SubItems.Add("Szünetel")
-                    ListView1.Items(ListView1.Items.Count - 1).SubItems.Add(targetdir)
-                    ListView1.Items(ListView1.Items.Count - 1).SubItems.Add(filetarget)
+                    ListView1.Items(ListView1.Items.Count - 1).SubItems.Add(totalSize)
+                    ListView1.Items(ListView1.Items.Count - 1).SubItems.Add(downloadedSize)
                     ListView1.Items(ListView1.Items.Count - 1).SubItems.Add(" ")
                     ListView1.Items(ListView1.Items.Count - 1).SubItems.Add(" ")
-                    ListView1.Items(ListView1.Items.Count - 1).SubItems.Add(filedir)
-                    ListView1.Items(ListView1.Items.Count - 1).SubItems.Add(filesize)
+                    ListView1.Items(ListView1.Items.Count - 1).SubItems.Add(folder)
+                    ListView1.Items(ListView1.Items.Count - 1).SubItems.Add(note)
                 Loop
                 FileReader.Close()
             End If
         End If
         System.IO.Directory.SetCurrentDirectory(dir)
-        If rOpen = True Then
+        If badLink = True Then
             MsgBox("Egy, vagy több link nem felelt meg az alábbi feltétel(ek)nek: " & vbNewLine & "- data.hu-s letöltő link (http://data.hu/get/xxxxx/w.xyz)" & vbNewLine & "- link formátum (http://....)", MsgBoxStyle.Critical, "Link Hiba")
         End If
         ListViewUpdate()
@@ -430,17 +430,17 @@ Partial Public Class Form1
     End Sub
     Private Sub Button22_Activate() Handles Button22.Activate
         Dim IndexMatrix As ListView.SelectedIndexCollection
-        Dim deadList As Object
+        Dim movedItem As ListViewItem
         Dim s As Integer
         s = 0
         IndexMatrix = ListView1.SelectedIndices()
         For a = 0 To ListView1.Items.Count - 1
             If IndexMatrix.Contains(a) = True Then
-                deadList = ListView1.Items(a)
+                movedItem = ListView1.Items(a)
                 ListView1.Items.RemoveAt(a)
                 ' s counts rows already moved, so the selected rows keep their relative order at
                 ' the top. Example: selected rows 0, 2 and 5 end at 0, 1 and 2.
-                ListView1.Items.Insert(0 + s, deadList)
+                ListView1.Items.Insert(0 + s, movedItem)
                 ListView1.Items(0).EnsureVisible()
                 s += 1
             End If
@@ -448,18 +448,18 @@ Partial Public Class Form1
     End Sub
     Private Sub Button23_Activate() Handles Button23.Activate
         Dim IndexMatrix As ListView.SelectedIndexCollection
-        Dim deadList As Object
+        Dim movedItem As ListViewItem
         Dim s As Integer
         s = 0
         IndexMatrix = ListView1.SelectedIndices()
         For a = ListView1.Items.Count - 1 To 0 Step -1
             If IndexMatrix.Contains(a) = True Then
-                deadList = ListView1.Items(a)
+                movedItem = ListView1.Items(a)
                 ListView1.Items.RemoveAt(a)
                 ' After RemoveAt, Count - s places the first moved row last and each later one
                 ' just above the rows already moved. Example: in 10 rows with 3, 6 and 9 selected,
                 ' row 9 stays at 9, row 6 goes to 8 and row 3 to 7.
-                ListView1.Items.Insert(ListView1.Items.Count - s, deadList)
+                ListView1.Items.Insert(ListView1.Items.Count - s, movedItem)
                 ListView1.Items(ListView1.Items.Count - 1).EnsureVisible()
                 s += 1
             End If
