@@ -125,28 +125,28 @@ Partial Public Class Form1
         ' list. Only the moves 1→3, 2→1, 2→3 and 3→1 are handled. Any other source and target pair
         ' is dropped without effect.
         If ListViewFront = 1 AndAlso nNode.Text = "Törölt linkek" Then
-            Dim LinkColumn As String
-            Dim LinkExt As String
-            Dim ConstColumn As String
-            Dim linkSzam As Integer
+            Dim removed As Integer
+            Dim entry As String
+            Dim rowIndex As String
+            Dim charIndex As Integer
             Dim row As String
-            LinkColumn = 0
-            LinkExt = ""
+            removed = 0
+            entry = ""
             ' Splits the payload on CR only. Each row after the first therefore begins with the LF
             ' left over from the previous CRLF. The check for a first character other than "h"
             ' removes that LF.
-            For linkSzam = 0 To Len(e.Data.GetData(DataFormats.StringFormat)) - 1
-                If e.Data.GetData(DataFormats.StringFormat)(linkSzam) <> Chr(13) Then
-                    LinkExt = LinkExt + e.Data.GetData(DataFormats.StringFormat)(linkSzam)
+            For charIndex = 0 To Len(e.Data.GetData(DataFormats.StringFormat)) - 1
+                If e.Data.GetData(DataFormats.StringFormat)(charIndex) <> Chr(13) Then
+                    entry = entry + e.Data.GetData(DataFormats.StringFormat)(charIndex)
                 Else
                     ' InStr is 1-based, so this keeps the text before the first "|". The index is
                     ' taken after the last "|", so a "|" inside the text still leaves the index
                     ' intact.
-                    row = Strings.Left(LinkExt, InStr(LinkExt, "|") - 1)
+                    row = Strings.Left(entry, InStr(entry, "|") - 1)
                     If row(0) <> "h" Then
                         row = Strings.Right(row, Strings.Len(row) - 1)
                     End If
-                    ConstColumn = Strings.Right(LinkExt, Len(LinkExt) - InStrRev(LinkExt, "|"))
+                    rowIndex = Strings.Right(entry, Len(entry) - InStrRev(entry, "|"))
                     ' Each moved row is inserted at the top with image 5. Several rows dropped
                     ' together therefore appear in reverse order.
                     ListView3.Items.Insert(0, row, 5)
@@ -154,31 +154,31 @@ Partial Public Class Form1
                     ' reduced by the number of rows already removed. With rows 2 and 5 selected,
                     ' this removes at 2, then at 5 - 1 = 4. This only holds because the payload
                     ' lists indices in ascending order.
-                    ListView1.Items.RemoveAt(Convert.ToInt32(ConstColumn - LinkColumn))
-                    LinkExt = ""
-                    LinkColumn = LinkColumn + 1
+                    ListView1.Items.RemoveAt(Convert.ToInt32(rowIndex - removed))
+                    entry = ""
+                    removed = removed + 1
                 End If
             Next
         End If
 
         If ListViewFront = 2 Then
             If nNode.Text = "DataGet" Then
-                Dim LinkColumn As String
-                Dim LinkExt As String
-                Dim ConstColumn As String
-                Dim linkSzam As Integer
+                Dim removed As Integer
+                Dim entry As String
+                Dim rowIndex As String
+                Dim charIndex As Integer
                 Dim row As String
-                LinkColumn = 0
-                LinkExt = ""
-                For linkSzam = 0 To Len(e.Data.GetData(DataFormats.StringFormat)) - 1
-                    If e.Data.GetData(DataFormats.StringFormat)(linkSzam) <> Chr(13) Then
-                        LinkExt = LinkExt + e.Data.GetData(DataFormats.StringFormat)(linkSzam)
+                removed = 0
+                entry = ""
+                For charIndex = 0 To Len(e.Data.GetData(DataFormats.StringFormat)) - 1
+                    If e.Data.GetData(DataFormats.StringFormat)(charIndex) <> Chr(13) Then
+                        entry = entry + e.Data.GetData(DataFormats.StringFormat)(charIndex)
                     Else
-                        row = Strings.Left(LinkExt, InStr(LinkExt, "|") - 1)
+                        row = Strings.Left(entry, InStr(entry, "|") - 1)
                         If row(0) <> "h" Then
                             row = Strings.Right(row, Strings.Len(row) - 1)
                         End If
-                        ConstColumn = Strings.Right(LinkExt, Len(LinkExt) - InStrRev(LinkExt, "|"))
+                        rowIndex = Strings.Right(entry, Len(entry) - InStrRev(entry, "|"))
                         ' A row moved back into the main list gets image 0 and the same nine
                         ' subitems as the main list's other rows. Column 2 holds "Szünetel", and
                         ' other handlers read that column to decide between start and stop.
@@ -191,56 +191,56 @@ Partial Public Class Form1
                         ListView1.Items(ListView1.Items.Count - 1).SubItems.Add(" ")
                         ListView1.Items(ListView1.Items.Count - 1).SubItems.Add(Target)
                         ListView1.Items(ListView1.Items.Count - 1).SubItems.Add(" ")
-                        ListView2.Items.RemoveAt(Convert.ToInt32(ConstColumn - LinkColumn))
-                        LinkExt = ""
-                        LinkColumn = LinkColumn + 1
+                        ListView2.Items.RemoveAt(Convert.ToInt32(rowIndex - removed))
+                        entry = ""
+                        removed = removed + 1
                     End If
                 Next
             End If
 
             If nNode.Text = "Törölt linkek" Then
-                Dim LinkColumn As String
-                Dim LinkExt As String
-                Dim ConstColumn As String
-                Dim linkSzam As Integer
+                Dim removed As Integer
+                Dim entry As String
+                Dim rowIndex As String
+                Dim charIndex As Integer
                 Dim row As String
-                LinkColumn = 0
-                LinkExt = ""
-                For linkSzam = 0 To Len(e.Data.GetData(DataFormats.StringFormat)) - 1
-                    If e.Data.GetData(DataFormats.StringFormat)(linkSzam) <> Chr(13) Then
-                        LinkExt = LinkExt + e.Data.GetData(DataFormats.StringFormat)(linkSzam)
+                removed = 0
+                entry = ""
+                For charIndex = 0 To Len(e.Data.GetData(DataFormats.StringFormat)) - 1
+                    If e.Data.GetData(DataFormats.StringFormat)(charIndex) <> Chr(13) Then
+                        entry = entry + e.Data.GetData(DataFormats.StringFormat)(charIndex)
                     Else
-                        row = Strings.Left(LinkExt, InStr(LinkExt, "|") - 1)
+                        row = Strings.Left(entry, InStr(entry, "|") - 1)
                         If row(0) <> "h" Then
                             row = Strings.Right(row, Strings.Len(row) - 1)
                         End If
-                        ConstColumn = Strings.Right(LinkExt, Len(LinkExt) - InStrRev(LinkExt, "|"))
+                        rowIndex = Strings.Right(entry, Len(entry) - InStrRev(entry, "|"))
                         ListView3.Items.Insert(0, row, 5)
-                        ListView2.Items.RemoveAt(Convert.ToInt32(ConstColumn - LinkColumn))
-                        LinkExt = ""
-                        LinkColumn = LinkColumn + 1
+                        ListView2.Items.RemoveAt(Convert.ToInt32(rowIndex - removed))
+                        entry = ""
+                        removed = removed + 1
                     End If
                 Next
             End If
         End If
 
         If ListViewFront = 3 AndAlso nNode.Text = "DataGet" Then
-            Dim LinkColumn As String
-            Dim LinkExt As String
-            Dim ConstColumn As String
-            Dim linkSzam As Integer
+            Dim removed As Integer
+            Dim entry As String
+            Dim rowIndex As String
+            Dim charIndex As Integer
             Dim row As String
-            LinkColumn = 0
-            LinkExt = ""
-            For linkSzam = 0 To Len(e.Data.GetData(DataFormats.StringFormat)) - 1
-                If e.Data.GetData(DataFormats.StringFormat)(linkSzam) <> Chr(13) Then
-                    LinkExt = LinkExt + e.Data.GetData(DataFormats.StringFormat)(linkSzam)
+            removed = 0
+            entry = ""
+            For charIndex = 0 To Len(e.Data.GetData(DataFormats.StringFormat)) - 1
+                If e.Data.GetData(DataFormats.StringFormat)(charIndex) <> Chr(13) Then
+                    entry = entry + e.Data.GetData(DataFormats.StringFormat)(charIndex)
                 Else
-                    row = Strings.Left(LinkExt, InStr(LinkExt, "|") - 1)
+                    row = Strings.Left(entry, InStr(entry, "|") - 1)
                     If row(0) <> "h" Then
                         row = Strings.Right(row, Strings.Len(row) - 1)
                     End If
-                    ConstColumn = Strings.Right(LinkExt, Len(LinkExt) - InStrRev(LinkExt, "|"))
+                    rowIndex = Strings.Right(entry, Len(entry) - InStrRev(entry, "|"))
                     ListView1.Items.Add(row, 0)
                     ListView1.Items(ListView1.Items.Count - 1).SubItems.Add("0%")
                     ListView1.Items(ListView1.Items.Count - 1).SubItems.Add("Szünetel")
@@ -250,9 +250,9 @@ Partial Public Class Form1
                     ListView1.Items(ListView1.Items.Count - 1).SubItems.Add(" ")
                     ListView1.Items(ListView1.Items.Count - 1).SubItems.Add(Target)
                     ListView1.Items(ListView1.Items.Count - 1).SubItems.Add(" ")
-                    ListView3.Items.RemoveAt(Convert.ToInt32(ConstColumn - LinkColumn))
-                    LinkExt = ""
-                    LinkColumn = LinkColumn + 1
+                    ListView3.Items.RemoveAt(Convert.ToInt32(rowIndex - removed))
+                    entry = ""
+                    removed = removed + 1
                 End If
             Next
         End If
