@@ -21,7 +21,7 @@ Public Class LinkChecker
     End Sub
 
     Private Sub OnDrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles ListBox1.DrawItem
-        Dim str As String
+        Dim colorName As String
         Dim r As Rectangle = e.Bounds
         Dim brush As SolidBrush
 
@@ -37,16 +37,16 @@ Public Class LinkChecker
             e.Graphics.FillRectangle(SystemBrushes.Window, r)
         End If
 
-        ' Active is True when the page lacked the marker, so those links are drawn red and bold.
-        If itm.Active Then
-            str = "Red"
+        ' Dead is True when the page lacked the marker, so those links are drawn red and bold.
+        If itm.Dead Then
+            colorName = "Red"
         Else
-            str = "Green"
+            colorName = "Green"
         End If
 
-        brush = New SolidBrush(Color.FromName(str))
+        brush = New SolidBrush(Color.FromName(colorName))
 
-        If itm.Active = True Then
+        If itm.Dead = True Then
             font = New Font(e.Font, FontStyle.Bold)
         Else
             ' The font is cloned so that disposing it below leaves e.Font untouched.
@@ -111,9 +111,9 @@ Public Class LinkChecker
         If BackgroundWorker1.CancellationPending Then Exit Sub
         ' isAlive is -1 when the marker was not found.
         If LinkStatus.isAlive <> -1 Then
-            ListBox1.Items.Add(New TestClass(False, mit))
+            ListBox1.Items.Add(New CheckedLink(False, mit))
         Else
-            ListBox1.Items.Add(New TestClass(True, mit))
+            ListBox1.Items.Add(New CheckedLink(True, mit))
         End If
     End Sub
 
@@ -144,14 +144,14 @@ Public Class LinkChecker
         End If
     End Sub
 
-    Public Class TestClass
-        Public Sub New(ByVal Active As Boolean, ByVal Name As String)
-            Me.Active = Active
+    Public Class CheckedLink
+        Public Sub New(ByVal Dead As Boolean, ByVal Name As String)
+            Me.Dead = Dead
             Me.Name = Name
         End Sub
         Public Sub New()
         End Sub
-        Public Active As Boolean
+        Public Dead As Boolean
         Public Name As String
 
     End Class

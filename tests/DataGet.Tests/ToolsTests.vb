@@ -34,9 +34,9 @@ Public Class ToolsTests
         checker.Button3.PerformClick()
         checker.Button3.PerformClick()
         WaitUntil(Function() Not checker.BackgroundWorker1.IsBusy)
-        Dim results = checker.ListBox1.Items.Cast(Of DataGet2.LinkChecker.TestClass)
+        Dim results = checker.ListBox1.Items.Cast(Of DataGet2.LinkChecker.CheckedLink)
         Assert.Equal({"http://data.hu/get/1/a.zip", "http://data.hu/get/9/dead.zip"}, results.Select(Function(t) t.Name))
-        Assert.Equal({False, True}, results.Select(Function(t) t.Active))
+        Assert.Equal({False, True}, results.Select(Function(t) t.Dead))
         checker.TextBox1.Text = "http://data.hu/get/1/a.zip" & vbCrLf & "http://data.hu/get/1/a.zip"
         checker.Button3.PerformClick()
         Threading.Thread.Sleep(2000) ' the first link is checked, and its result waits for the window
