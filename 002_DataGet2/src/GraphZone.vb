@@ -126,11 +126,11 @@ Public Class GraphZone
     ''' Keeps the cursor's offset from the form's corner so the grab point stays under the cursor
     ''' while dragging.
     ''' </summary>
-    Private Sub Form1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
+    Private Sub GraphZone_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         mouseX = MousePosition.X - Me.Location.X
         mouseY = MousePosition.Y - Me.Location.Y
     End Sub
-    Private Sub Form1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
+    Private Sub GraphZone_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
         If e.Button = Windows.Forms.MouseButtons.Left Then
             newPoint = MousePosition
             newPoint.X = newPoint.X - mouseX
@@ -145,13 +145,13 @@ Public Class GraphZone
     ''' <summary>
     ''' Indices 1..36 hold one bar height in pixels per tick; index 0 is not used.
     ''' </summary>
-    Dim x(36) As Integer
+    Dim bars(36) As Integer
     ''' <summary>
     ''' Divisor that scales the speed to pixels, chosen from Form1.ConnectionSpeed.
     ''' </summary>
     Dim oszto As Integer
     Dim readings As Integer
-    Dim paintt As Boolean
+    Dim graphShown As Boolean
     ''' <summary>
     ''' Slots 1..5 hold progress text of downloading items in list order; index 0 is not used.
     ''' </summary>
@@ -204,11 +204,11 @@ Public Class GraphZone
         e.Graphics.DrawRectangle(Pens.Black, 0, 0, 37, 37)
 
 
-        If paintt = True Then
+        If graphShown = True Then
 
             ' Bars grow up from baseline y=36; heights above 36 extend past the top of the widget.
             For i = 36 To 1 Step -1
-                e.Graphics.DrawLine(GraphPen, i, 36, i, 36 - x(i))
+                e.Graphics.DrawLine(GraphPen, i, 36, i, 36 - bars(i))
             Next i
             ' Each download gets a window of ticks: 1-2, 4-6, 8-10, 12-14, 16-18. At 3, 7, 11 and
             ' 15 the label keeps its previous text.
@@ -264,20 +264,20 @@ Public Class GraphZone
                 ' The timer stops itself when idle; nothing in this class enables it again.
                 Timer1.Enabled = False
                 For i = 36 To 1 Step -1
-                    x(i) = 0
+                    bars(i) = 0
                 Next i
                 Label1.Text = ""
-                paintt = False
+                graphShown = False
             Else
                 Me.BackgroundImage = Nothing
                 ' Scrolls right to left: column 1 is dropped and the newest value goes into column
                 ' 36.
                 For i = 2 To 36 'shift left
-                    x(i - 1) = x(i)
+                    bars(i - 1) = bars(i)
                 Next i
                 ' Example: 512000 / 1024 = 500, and with oszto 25 that gives a 20 pixel bar.
-                x(36) = CInt((currentSpeed / 1024) / oszto)
-                paintt = True
+                bars(36) = CInt((currentSpeed / 1024) / oszto)
+                graphShown = True
                 Me.Refresh()
 
             End If
