@@ -14,24 +14,24 @@ Public Class AddLinks
     ''' and GraphZone call it right after Show. A link already listed is not added again.
     ''' </summary>
     Public Sub Button2_Click() Handles Button2.Click
-        Dim add As String
-        Dim bool As Boolean = False
+        Dim line As String
+        Dim badLink As Boolean = False
         If Clipboard.ContainsText = True Then
             ' Lines are split on CR, and the LF of a CRLF is dropped from the next line.
-            For Each add In Clipboard.GetText(TextDataFormat.Text).Split(Chr(13))
-                add = add.Trim(Chr(10))
-                If add = "" Then Continue For
-                If InStr(add, "http://data.hu/get/") = 1 Then
-                    If Strings.Right(add, 5) = ".html" Then
-                        add = Strings.Left(add, (InStr(add, ".html") - 1))
+            For Each line In Clipboard.GetText(TextDataFormat.Text).Split(Chr(13))
+                line = line.Trim(Chr(10))
+                If line = "" Then Continue For
+                If InStr(line, "http://data.hu/get/") = 1 Then
+                    If Strings.Right(line, 5) = ".html" Then
+                        line = Strings.Left(line, (InStr(line, ".html") - 1))
                     End If
-                    If Not ListBox1.Items.Contains(add) Then ListBox1.Items.Add(add)
+                    If Not ListBox1.Items.Contains(line) Then ListBox1.Items.Add(line)
                 Else
-                    bool = True
+                    badLink = True
                 End If
             Next
         End If
-        If bool = True Then
+        If badLink = True Then
             MsgBox("Egy, vagy több link nem felelt meg az alábbi feltétel(ek)nek: " & Chr(13) & Chr(10) & "- data.hu-s letöltő link (http://data.hu/get/xxxxx/w.xyz)" & Chr(13) & Chr(10) & "- link formátum (http://....)", MsgBoxStyle.Critical, "Link Hiba")
         End If
     End Sub

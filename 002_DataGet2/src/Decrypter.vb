@@ -34,9 +34,9 @@ Public Class Decrypter
         Dim clipped As String
         Dim counter As Integer
         Dim counter2 As Integer
-        Dim add As String = ""
-        Dim add2 As String
-        Dim bool As Boolean = False
+        Dim line As String = ""
+        Dim withoutLf As String
+        Dim badLink As Boolean = False
 
         If Clipboard.ContainsText = True Then
             clipped = Clipboard.GetText(TextDataFormat.Text)
@@ -46,69 +46,69 @@ Public Class Decrypter
             For counter = 0 To (Len(clipped) - 1)
 
                 If clipped(counter) <> (Chr(13)) Then
-                    add = add & (clipped(counter))
+                    line = line & (clipped(counter))
                 Else
 
-                    If add.Trim() = "" Then
-                    ElseIf add(0) = "h" Then
-                        If InStr(add, "http://data.hu/get/") = 1 Then
-                            If Strings.Right(add, 5) = ".html" Then
-                                add = Strings.Left(add, (InStr(add, ".html") - 1))
+                    If line.Trim() = "" Then
+                    ElseIf line(0) = "h" Then
+                        If InStr(line, "http://data.hu/get/") = 1 Then
+                            If Strings.Right(line, 5) = ".html" Then
+                                line = Strings.Left(line, (InStr(line, ".html") - 1))
                             End If
-                            ListBox1.Items.Add(add)
+                            ListBox1.Items.Add(line)
                         Else
                             ' Rejected lines are only flagged here, so one message covers all of
                             ' them after the loop.
-                            bool = True
+                            badLink = True
                         End If
                     Else
-                        add2 = ""
-                        For counter2 = 1 To (Len(add) - 1)
-                            add2 = add2 + (add(counter2))
+                        withoutLf = ""
+                        For counter2 = 1 To (Len(line) - 1)
+                            withoutLf = withoutLf + (line(counter2))
                         Next
-                        If (InStr(add2, "http://data.hu/get/")) = 1 Then
-                            If Strings.Right(add2, 5) = ".html" Then
-                                add2 = Strings.Left(add2, (InStr(add2, ".html") - 1))
+                        If (InStr(withoutLf, "http://data.hu/get/")) = 1 Then
+                            If Strings.Right(withoutLf, 5) = ".html" Then
+                                withoutLf = Strings.Left(withoutLf, (InStr(withoutLf, ".html") - 1))
                             End If
-                            ListBox1.Items.Add(add2)
+                            ListBox1.Items.Add(withoutLf)
                         Else
-                            bool = True
+                            badLink = True
                         End If
                     End If
-                    add = ""
+                    line = ""
                 End If
             Next
 
             ' The last line has no trailing CR, so it is handled here after the loop.
-            If add.Trim() = "" Then
-            ElseIf add(0) = "h" Then
-                If InStr(add, "http://data.hu/get/") = 1 Then
-                    If Strings.Right(add, 5) = ".html" Then
-                        add = Strings.Left(add, (InStr(add, ".html") - 1))
+            If line.Trim() = "" Then
+            ElseIf line(0) = "h" Then
+                If InStr(line, "http://data.hu/get/") = 1 Then
+                    If Strings.Right(line, 5) = ".html" Then
+                        line = Strings.Left(line, (InStr(line, ".html") - 1))
                     End If
-                    ListBox1.Items.Add(add)
+                    ListBox1.Items.Add(line)
                 Else
-                    bool = True
+                    badLink = True
                 End If
             Else
-                add2 = ""
-                For counter2 = 1 To (Len(add) - 1)
-                    add2 = add2 + (add(counter2))
+                withoutLf = ""
+                For counter2 = 1 To (Len(line) - 1)
+                    withoutLf = withoutLf + (line(counter2))
                 Next
-                If (InStr(add2, "http://data.hu/get/")) = 1 Then
-                    If Strings.Right(add2, 5) = ".html" Then
-                        add2 = Strings.Left(add2, (InStr(add2, ".html") - 1))
+                If (InStr(withoutLf, "http://data.hu/get/")) = 1 Then
+                    If Strings.Right(withoutLf, 5) = ".html" Then
+                        withoutLf = Strings.Left(withoutLf, (InStr(withoutLf, ".html") - 1))
                     End If
-                    ListBox1.Items.Add(add2)
+                    ListBox1.Items.Add(withoutLf)
                 Else
-                    bool = True
+                    badLink = True
                 End If
             End If
 
             Button2.Enabled = Not BackgroundWorker1.IsBusy
 
         End If
-        If bool = True Then
+        If badLink = True Then
             MsgBox("Egy, vagy több link nem felelt meg az alábbi feltétel(ek)nek: " & Chr(13) & Chr(10) & "- data.hu-s letöltő link (http://data.hu/get/xxxxx/w.xyz)" & Chr(13) & Chr(10) & "- link formátum (http://....)", MsgBoxStyle.Critical, "Link Hiba")
         End If
 

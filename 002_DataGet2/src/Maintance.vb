@@ -88,9 +88,9 @@ Public Class Maintance
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim i, j As Integer
         Dim clipboardtext As String
-        Dim temptext As String
-        Dim error1 As Boolean = False
-        Dim buffer2 As String = ""
+        Dim withoutLf As String
+        Dim badLink As Boolean = False
+        Dim line As String = ""
         If Clipboard.ContainsText = True Then
             clipboardtext = Clipboard.GetText(TextDataFormat.Text)
             ' The text is split on CR only. Every line after a CRLF therefore starts with the LF,
@@ -98,62 +98,62 @@ Public Class Maintance
             ' one, is skipped.
             For j = 0 To Len(clipboardtext) - 1
                 If clipboardtext(j) <> Chr(13) Then
-                    buffer2 = buffer2 + clipboardtext(j)
+                    line = line + clipboardtext(j)
                 Else
-                    If buffer2.Trim() = "" Then
-                    ElseIf CStr(buffer2(0)) = "h" Then
-                        If InStr(buffer2, "http://data.hu/get/") = 1 Then
-                            If Strings.Right(buffer2, 5) = ".html" Then
-                                buffer2 = Strings.Left(buffer2, InStr(buffer2, ".html") - 1)
+                    If line.Trim() = "" Then
+                    ElseIf CStr(line(0)) = "h" Then
+                        If InStr(line, "http://data.hu/get/") = 1 Then
+                            If Strings.Right(line, 5) = ".html" Then
+                                line = Strings.Left(line, InStr(line, ".html") - 1)
                             End If
-                            ListBox1.Items.Add(buffer2)
+                            ListBox1.Items.Add(line)
                         Else
-                            error1 = True
+                            badLink = True
                         End If
                     Else
-                        temptext = ""
-                        For i = 1 To Len(buffer2) - 1
-                            temptext += buffer2(i)
+                        withoutLf = ""
+                        For i = 1 To Len(line) - 1
+                            withoutLf += line(i)
                         Next
-                        If InStr(temptext, "http://data.hu/get/") = 1 Then
-                            If Strings.Right(temptext, 5) = ".html" Then
-                                temptext = Strings.Left(temptext, InStr(temptext, ".html") - 1)
+                        If InStr(withoutLf, "http://data.hu/get/") = 1 Then
+                            If Strings.Right(withoutLf, 5) = ".html" Then
+                                withoutLf = Strings.Left(withoutLf, InStr(withoutLf, ".html") - 1)
                             End If
-                            ListBox1.Items.Add(temptext)
+                            ListBox1.Items.Add(withoutLf)
                         Else
-                            error1 = True
+                            badLink = True
                         End If
                     End If
-                    buffer2 = ""
+                    line = ""
                 End If
             Next
             ' The last line has no closing CR, so it is checked here after the loop.
-            If buffer2.Trim() = "" Then
-            ElseIf CStr(buffer2(0)) = "h" Then
-                If InStr(buffer2, "http://data.hu/get/") = 1 Then
-                    If Strings.Right(buffer2, 5) = ".html" Then
-                        buffer2 = Strings.Left(buffer2, InStr(buffer2, ".html") - 1)
+            If line.Trim() = "" Then
+            ElseIf CStr(line(0)) = "h" Then
+                If InStr(line, "http://data.hu/get/") = 1 Then
+                    If Strings.Right(line, 5) = ".html" Then
+                        line = Strings.Left(line, InStr(line, ".html") - 1)
                     End If
-                    ListBox1.Items.Add(buffer2)
+                    ListBox1.Items.Add(line)
                 Else
-                    error1 = True
+                    badLink = True
                 End If
             Else
-                temptext = ""
-                For i = 1 To Len(buffer2) - 1
-                    temptext += buffer2(i)
+                withoutLf = ""
+                For i = 1 To Len(line) - 1
+                    withoutLf += line(i)
                 Next
-                If InStr(temptext, "http://data.hu/get/") = 1 Then
-                    If Strings.Right(temptext, 5) = ".html" Then
-                        temptext = Strings.Left(temptext, InStr(temptext, ".html") - 1)
+                If InStr(withoutLf, "http://data.hu/get/") = 1 Then
+                    If Strings.Right(withoutLf, 5) = ".html" Then
+                        withoutLf = Strings.Left(withoutLf, InStr(withoutLf, ".html") - 1)
                     End If
-                    ListBox1.Items.Add(temptext)
+                    ListBox1.Items.Add(withoutLf)
                 Else
-                    error1 = True
+                    badLink = True
                 End If
             End If
         End If
-        If error1 = True Then
+        If badLink = True Then
             MsgBox("Egy, vagy több link nem felelt meg az alábbi feltétel(ek)nek: " + vbNewLine + "- data.hu-s letöltő link (http://data.hu/get/xxxxx/w.xyz)" + vbNewLine + "- link formátum (http://....)", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Link Hiba")
         End If
         If ListBox1.Items.Count > 0 Then
