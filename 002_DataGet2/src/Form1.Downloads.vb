@@ -183,7 +183,7 @@ Partial Public Class Form1
     ''' Runs on a background thread, so every list or form change goes through Me.Invoke. The
     ''' partial file is the target name plus ".dg!".
     ''' </summary>
-    Private Sub DownloadThread(ByVal mitt As String)
+    Private Sub DownloadThread(ByVal linkAndFolder As String)
         Dim lenghtofdownload As Long
         Dim request As System.Net.HttpWebRequest
         Dim response As System.Net.HttpWebResponse
@@ -200,8 +200,8 @@ Partial Public Class Form1
         Dim SafeDL As DownloadCompleteSafe
         Dim realfilesize As Long
         Dim proxy As WebProxy
-        mit = Strings.Left(mitt, InStr(mitt, "|") - 1)
-        downloadway = Strings.Right(mitt, Len(mitt) - InStrRev(mitt, "|"))
+        mit = Strings.Left(linkAndFolder, InStr(linkAndFolder, "|") - 1)
+        downloadway = Strings.Right(linkAndFolder, Len(linkAndFolder) - InStrRev(linkAndFolder, "|"))
         If Not My.Computer.FileSystem.DirectoryExists(downloadway) Then
             My.Computer.FileSystem.CreateDirectory(downloadway)
         End If

@@ -334,9 +334,9 @@ Partial Public Class Form1
         End If
         ' Ctrl+A selects every row one by one. Each change raises the selection events.
         If e.Control And e.KeyCode = Keys.A Then
-            Dim Col As Integer
-            For Col = 0 To ListView1.Items.Count - 1
-                ListView1.Items(Col).Selected = True
+            Dim row As Integer
+            For row = 0 To ListView1.Items.Count - 1
+                ListView1.Items(row).Selected = True
             Next
         End If
     End Sub
@@ -349,9 +349,9 @@ Partial Public Class Form1
             Button7_Activate()
         End If
         If e.Control And e.KeyCode = Keys.A Then
-            Dim Col As Integer
-            For Col = 0 To ListView2.Items.Count - 1
-                ListView2.Items(Col).Selected = True
+            Dim row As Integer
+            For row = 0 To ListView2.Items.Count - 1
+                ListView2.Items(row).Selected = True
             Next
         End If
     End Sub
@@ -364,9 +364,9 @@ Partial Public Class Form1
             Button7_Activate()
         End If
         If e.Control And e.KeyCode = Keys.A Then
-            Dim Col As Integer
-            For Col = 0 To ListView3.Items.Count - 1
-                ListView3.Items(Col).Selected = True
+            Dim row As Integer
+            For row = 0 To ListView3.Items.Count - 1
+                ListView3.Items(row).Selected = True
             Next
         End If
     End Sub
@@ -399,23 +399,23 @@ Partial Public Class Form1
             ' Item 8 is disabled for multiple selections. It is enabled only when exactly one
             ' paused row is selected.
             ContextMenuStrip1.Items(8).Enabled = False
-            Dim countd As Integer = 0
-            Dim counto As Integer = 0
+            Dim stopped As Integer = 0
+            Dim notStopped As Integer = 0
 
             ' Counts paused and other rows among the selection, read from the status in column 2.
             For i As Integer = ListView1.SelectedIndices.Count - 1 To 0 Step -1
                 If ListView1.Items.Item(ListView1.SelectedIndices.Item(i)).SubItems(2).Text = "Szünetel" Then
-                    countd = countd + 1
+                    stopped = stopped + 1
                 Else
-                    counto = counto + 1
+                    notStopped = notStopped + 1
                 End If
             Next
-            If countd = ListView1.SelectedItems.Count Then
+            If stopped = ListView1.SelectedItems.Count Then
                 ContextMenuStrip1.Items(0).Enabled = True
                 ContextMenuStrip1.Items(1).Enabled = False
                 ContextMenuStrip1.Items(2).Enabled = True
                 ContextMenuStrip1.Items(3).Enabled = False
-            ElseIf counto = ListView1.SelectedItems.Count Then
+            ElseIf notStopped = ListView1.SelectedItems.Count Then
                 ContextMenuStrip1.Items(0).Enabled = False
                 ContextMenuStrip1.Items(1).Enabled = True
                 ContextMenuStrip1.Items(2).Enabled = False
@@ -442,22 +442,22 @@ Partial Public Class Form1
                 ContextMenuStrip1.Items(8).Enabled = False
             End If
 
-            Dim countd As Integer = 0
-            Dim counto As Integer = 0
+            Dim stopped As Integer = 0
+            Dim notStopped As Integer = 0
 
             ' Items 2 and 3 follow the whole list rather than the selection. With an empty list
             ' both counts are zero and equal the item count, so the first branch applies.
             For i As Integer = ListView1.Items.Count - 1 To 0 Step -1
                 If ListView1.Items.Item(i).SubItems(2).Text = "Szünetel" Then
-                    countd = countd + 1
+                    stopped = stopped + 1
                 Else
-                    counto = counto + 1
+                    notStopped = notStopped + 1
                 End If
             Next
-            If countd = ListView1.Items.Count Then
+            If stopped = ListView1.Items.Count Then
                 ContextMenuStrip1.Items(2).Enabled = True
                 ContextMenuStrip1.Items(3).Enabled = False
-            ElseIf counto = ListView1.Items.Count Then
+            ElseIf notStopped = ListView1.Items.Count Then
                 ContextMenuStrip1.Items(2).Enabled = False
                 ContextMenuStrip1.Items(3).Enabled = True
             Else
@@ -475,20 +475,20 @@ Partial Public Class Form1
             ContextMenuStrip1.Items(7).Enabled = False
             ContextMenuStrip1.Items(8).Enabled = False
 
-            Dim countd As Integer = 0
-            Dim counto As Integer = 0
+            Dim stopped As Integer = 0
+            Dim notStopped As Integer = 0
 
             For i As Integer = ListView1.Items.Count - 1 To 0 Step -1
                 If ListView1.Items.Item(i).SubItems(2).Text = "Szünetel" Then
-                    countd = countd + 1
+                    stopped = stopped + 1
                 Else
-                    counto = counto + 1
+                    notStopped = notStopped + 1
                 End If
             Next
-            If countd = ListView1.Items.Count Then
+            If stopped = ListView1.Items.Count Then
                 ContextMenuStrip1.Items(2).Enabled = True
                 ContextMenuStrip1.Items(3).Enabled = False
-            ElseIf counto = ListView1.Items.Count Then
+            ElseIf notStopped = ListView1.Items.Count Then
                 ContextMenuStrip1.Items(2).Enabled = False
                 ContextMenuStrip1.Items(3).Enabled = True
             Else
@@ -515,17 +515,17 @@ Partial Public Class Form1
             ÖsszesLeállításaToolStripMenuItem_Click()
         End If
 
-        Dim Col As Integer
-        For Col = 0 To ListView1.Items.Count - 1
-            ListView1.Items(Col).Selected = True
+        Dim row As Integer
+        For row = 0 To ListView1.Items.Count - 1
+            ListView1.Items(row).Selected = True
         Next
         Button1_Activate()
     End Sub
 
     Private Sub ÖsszesLeállításaToolStripMenuItem_Click() Handles ÖsszesLeállításaToolStripMenuItem.Click
-        Dim Col As Integer
-        For Col = 0 To ListView1.Items.Count - 1
-            ListView1.Items(Col).Selected = True
+        Dim row As Integer
+        For row = 0 To ListView1.Items.Count - 1
+            ListView1.Items(row).Selected = True
         Next
         Button2_Activate()
     End Sub

@@ -27,23 +27,23 @@ Partial Public Class Form1
         Else
             ToolStripMenuItem1.Checked = False
         End If
-        Dim i, x As Integer
-        i = 0
-        x = 0
+        Dim stopped, notStopped As Integer
+        stopped = 0
+        notStopped = 0
         For c = ListView1.Items.Count - 1 To 0 Step -1
             If ListView1.Items.Item(c).SubItems(2).Text = "Szünetel" Then
-                i += 1
+                stopped += 1
             Else
-                x += 1
+                notStopped += 1
             End If
         Next
-        ' An empty list makes i equal Count (both 0), so the first branch applies. Otherwise item
-        ' 8 stays enabled whenever some row is paused and item 9 whenever some row is not. Both
+        ' An empty list makes stopped equal Count (both 0), so the first branch applies. Otherwise
+        ' item 8 stays enabled whenever some row is paused and item 9 whenever some row is not. Both
         ' are addressed by position, so reordering the menu changes which items this touches.
-        If i = ListView1.Items.Count Then
+        If stopped = ListView1.Items.Count Then
             ContextMenuStrip2.Items(8).Enabled = True
             ContextMenuStrip2.Items(9).Enabled = False
-        ElseIf x = ListView1.Items.Count Then
+        ElseIf notStopped = ListView1.Items.Count Then
             ContextMenuStrip2.Items(8).Enabled = False
             ContextMenuStrip2.Items(9).Enabled = True
         Else
@@ -224,23 +224,23 @@ Partial Public Class Form1
         Next
     End Sub
     Private Sub Button7_Activate() Handles Button7.Activate
-        Dim dd As String
+        Dim links As String
         Select Case ListViewFront
             Case Is = 1
                 If Not ListView1.Items.Count = 0 Then
                     With ListView1
                         If .SelectedItems.Count > 0 Then
-                            dd = ""
+                            links = ""
                             For i = 0 To .SelectedIndices.Count - 1
-                                dd = dd & ListView1.Items(ListView1.SelectedIndices(i)).Text & vbNewLine
+                                links = links & ListView1.Items(ListView1.SelectedIndices(i)).Text & vbNewLine
                             Next
                             ' Len - 2 drops the trailing vbNewLine (CR LF). Example: two
                             ' 20-character links give 44 characters, trimmed to 42.
-                            dd = Strings.Left(dd, Len(dd) - 2)
+                            links = Strings.Left(links, Len(links) - 2)
                             ' Clip, which also holds the watched link, gets the same text that
                             ' goes to the clipboard.
-                            Clip = dd
-                            Clipboard.SetText(dd)
+                            Clip = links
+                            Clipboard.SetText(links)
                         End If
                     End With
                 End If
@@ -248,13 +248,13 @@ Partial Public Class Form1
                 If Not ListView2.Items.Count = 0 Then
                     With ListView2
                         If .SelectedItems.Count > 0 Then
-                            dd = ""
+                            links = ""
                             For i = 0 To .SelectedIndices.Count - 1
-                                dd = dd & ListView2.Items(ListView2.SelectedIndices(i)).Text & vbNewLine
+                                links = links & ListView2.Items(ListView2.SelectedIndices(i)).Text & vbNewLine
                             Next
-                            dd = Strings.Left(dd, Len(dd) - 2)
-                            Clip = dd
-                            Clipboard.SetText(dd)
+                            links = Strings.Left(links, Len(links) - 2)
+                            Clip = links
+                            Clipboard.SetText(links)
                         End If
                     End With
                 End If
@@ -262,13 +262,13 @@ Partial Public Class Form1
                 If Not ListView3.Items.Count = 0 Then
                     With ListView3
                         If .SelectedItems.Count > 0 Then
-                            dd = ""
+                            links = ""
                             For i = 0 To .SelectedIndices.Count - 1
-                                dd = dd & ListView3.Items(ListView3.SelectedIndices(i)).Text & vbNewLine
+                                links = links & ListView3.Items(ListView3.SelectedIndices(i)).Text & vbNewLine
                             Next
-                            dd = Strings.Left(dd, Len(dd) - 2)
-                            Clip = dd
-                            Clipboard.SetText(dd)
+                            links = Strings.Left(links, Len(links) - 2)
+                            Clip = links
+                            Clipboard.SetText(links)
                         End If
                     End With
                 End If
