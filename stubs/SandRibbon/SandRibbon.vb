@@ -388,8 +388,7 @@ Public Class Ribbon
     Private Sub ShowApplicationMenu(ByVal sender As Object, ByVal e As EventArgs)
         Dim menu As New WF.ContextMenuStrip
         For Each item As Button In applicationMenuValue.Items
-            Dim widget As Button = item
-            menu.Items.Add(item.Text, item.Image, Sub() widget.PerformActivate())
+            menu.Items.Add(item.Text, item.Image, Sub() item.PerformActivate())
         Next
         menu.Show(menuButton, 0, menuButton.Height)
     End Sub
