@@ -132,6 +132,8 @@ Public Class ToolsTests
         SetIni(45, "10")
         SetIni(76, "True")
         Dim main = ShowMain()
+        main.Button15.PerformActivate()
+        DataGet2.My.MyProject.Forms.Settings.Button1.PerformClick()
         main.CheckBox6.Checked = True
         Dim zone As DataGet2.GraphZone = DataGet2.My.MyProject.Forms.GraphZone
         Assert.True(zone.Visible)
@@ -140,7 +142,7 @@ Public Class ToolsTests
         Assert.Equal(DragDropEffects.None, DragEnter(zone, New DataObject(DataFormats.FileDrop, {"/tmp/a.zip"})))
         main.ListView1.Items(0).Selected = True
         main.Button1.PerformActivate()
-        WaitUntil(Function() zone.Label1.Text.EndsWith("%"))
+        WaitUntil(Function() zone.Label1.Text.EndsWith("%") AndAlso main.ListView1.Items(0).SubItems(5).Text.EndsWith(" KB/s"))
         main.Button2.PerformActivate()
         Assert.True(main.ShowGraphZone)
     End Sub
