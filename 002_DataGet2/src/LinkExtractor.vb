@@ -1,6 +1,8 @@
 Module LinkExtractor
 
-    Public downloadlink As String
+    ' Each download thread and the maintenance worker read the link right after their own call to
+    ' Main, so every thread keeps its own copy.
+    <ThreadStatic()> Public downloadlink As String
 
     ''' <summary>
     ''' Any failure, whether a bad URL, a network error or an HTTP error, returns an empty string,
